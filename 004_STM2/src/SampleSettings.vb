@@ -1,0 +1,145 @@
+Option Strict Off
+Option Explicit On
+Imports System.IO
+Public Class SampleSettings
+    Dim optLogType(3) As RadioButton
+    Dim saveDialog As New SaveFileDialog
+    Dim logFile As String
+    Dim currentLogFile As String
+    Dim updateStms As Boolean = False
+
+    Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
+        gnSample = numSample.Value
+        remain.bUpdateQPods = updateStms
+        glLogMultiple = numLoggingRate.Value
+        ' Each sample counts as 0.1 s, so 5 samples at rate 4 give 5 × 0.1 × 4 = 2.0 s, the same
+        ' figure txtInterval shows.
+        gdLogInterval = gnSample * 0.1 * glLogMultiple
+        gsCurrentLogFile = currentLogFile
+        gsLogFile = logFile
+        If _optLogType_0.Checked Then
+            gnLogType = 0
+            ' Overwrite removes the existing log as soon as OK is pressed, not when a run starts.
+            If File.Exists(gsCurrentLogFile) Then
+                File.Delete(gsCurrentLogFile)
+            End If
+        ElseIf _optLogType_1.Checked Then
+            gnLogType = 1
+        Else
+            gnLogType = 2
+        End If
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+    Private Sub SampleSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        ' Value throws if the stored setting lies outside Minimum..Maximum (1..50 here, 1..120 for
+        ' the logging rate).
+        numSample.Value = gnSample
+        numLoggingRate.Value = glLogMultiple
+        ' optLogType holds only indices 0 to 2 (index 3 stays Nothing), so gnLogType must be 0, 1
+        ' or 2 here.
+        optLogType(gnLogType).Checked = True
+        currentLogFile = gsCurrentLogFile
+        logFile = gsLogFile
+        ToolTips.SetToolTip(txtFileName, gsCurrentLogFile)
+    End Sub
+
+    Private Sub numLoggingRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numLoggingRate.ValueChanged
+        txtInterval.Text = (numSample.Value * 0.1 * numLoggingRate.Value).ToString("#0.00")
+    End Sub
+
+    Private Sub numPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSample.ValueChanged
+        txtInterval.Text = (numSample.Value * 0.1 * numLoggingRate.Value).ToString("#0.00")
+    End Sub
+
+    Private Sub btnSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSelect.Click
+        Try
+            With saveDialog
+                .Filter = "Log Files (*.log)|*.log"
+                .FilterIndex = 1
+                .InitialDirectory = My.Application.Info.DirectoryPath
+                .CheckPathExists = True
+                If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If .FileName <> "" Then
+                        logFile = .FileName
+                        ' changeLogPath reads the logFile field, not its argument, so logFile must
+                        ' be assigned first.
+                        If changeLogPath(logFile) = False Then
+                            MsgBox("Log File Path not accessible. Please select existing path with read / write enabled" & vbCrLf & logFile)
+                            ' With no current log file, View refuses to open anything.
+                            gsCurrentLogFile = Nothing
+                            Exit Sub
+                        End If
+                    End If
+                End If
+            End With
+
+            If gsCurrentLogFile <> Nothing Then
+                Dim find As Integer
+                find = gsCurrentLogFile.LastIndexOf("\")
+                If find >= 0 Then
+                    txtFileName.Text = gsCurrentLogFile.Substring(find + 1)
+                Else
+                    txtFileName.Text = gsCurrentLogFile
+                End If
+                ToolTips.SetToolTip(txtFileName, gsCurrentLogFile)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub btnView_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnView.Click
+        On Error Resume Next
+        If gsCurrentLogFile <> Nothing Then
+            If My.Settings.logViewer = "" Then
+                My.Settings.logViewer = "notepad.exe"
+            End If
+            Process.Start(My.Settings.logViewer, gsCurrentLogFile)
+        Else
+            MsgBox("Access to Log File disabled, path lost or can not read / write")
+        End If
+    End Sub
+
+    Private Function changeLogPath(ByVal path As String) As Boolean
+        Dim bAns As Boolean = False
+        Try
+            ' Appending an empty string creates a missing file without changing an existing one;
+            ' an unwritable path throws and returns False.
+            File.AppendAllText(logFile, "")
+
+            bAns = File.Exists(logFile)
+            If bAns = True Then
+                ' The name follows the stored gnLogType, not the option checked on this form.
+                Select Case gnLogType
+                    Case 0
+                        currentLogFile = logFile
+                    Case 2
+                        ' "C:\data.log" with run 7 becomes "C:\data_7.log".
+                        If logFile.LastIndexOf(".") > 1 Then
+                            Dim sFile As String, sExt As String
+                            sFile = logFile.Substring(0, logFile.LastIndexOf("."))
+                            sExt = Mid(logFile, Len(sFile) + 1, Len(logFile))
+                            currentLogFile = sFile & "_" & glRunNum & sExt
+                        Else
+                            currentLogFile = logFile & "_" & glRunNum
+                        End If
+                    Case Else
+                        currentLogFile = logFile
+                End Select
+            End If
+        Catch ex As Exception
+            bAns = False
+        End Try
+        Return bAns
+    End Function
+
+    Private Sub numPeriod_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles numSample.Leave
+        ' Leaving the samples box marks the change for remain.bUpdateQPods on OK.
+        updateStms = True
+    End Sub
+End Class
