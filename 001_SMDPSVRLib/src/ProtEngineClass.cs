@@ -13,6 +13,33 @@ namespace SMDP_SVRLib
 	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	public class ProtEngineClass : IProtEngine, ProtEngine, _IProtEngineEvents_Event
 	{
+		[DispId(1)]
+		public virtual extern byte ComPortNo
+		{
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			get;
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			set;
+		}
+
+		[DispId(2)]
+		public virtual extern long Baud
+		{
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			get;
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			set;
+		}
+
+		[DispId(3)]
+		public virtual extern PROTOCOL_SEL Protocol
+		{
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			get;
+			[MethodImpl(MethodImplOptions.InternalCall)]
+			set;
+		}
+
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(8)]
 		public virtual extern void Open();

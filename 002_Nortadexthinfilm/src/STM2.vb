@@ -178,6 +178,16 @@ Public Class STM2
 #End Region
 
 #Region "Public Method Definitions"
+    ''' <summary>
+    ''' The serial numbers that the last FindSTM2() found, from index 0; unused entries are Nothing.
+    ''' </summary>
+    Public QPodSerialNums(MAX_QPODS - 1) As String
+
+    Public Function FindSTM2() As Integer
+        ReDim QPodSerialNums(MAX_QPODS - 1)
+        Return FindSTM2(QPodSerialNums)
+    End Function
+
     Public Function FindSTM2(ByRef SNArray() As String) As Integer
         'Finds all STM2's on USB and returns in both numSTM2s and array of SN strings if passed
         Dim snBuf As String = ""

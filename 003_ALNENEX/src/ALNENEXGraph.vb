@@ -175,6 +175,26 @@ Public Class ALNENEXGraph
         AddHandler Me.Resize, AddressOf ALNENEXGraph2D_Resize
     End Sub
 
+    ''' <summary>
+    ''' Lays out the plot area and the title rectangles from the margins and the control's size, then
+    ''' rebuilds the grid and the data view and repaints.
+    ''' </summary>
+    Private Sub ALNENEXGraph2D_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+        viewLeft = leftMargin
+        viewTop = topMargin
+        viewWidth = Math.Max(1, Me.Width - leftMargin - rightMargin)
+        viewHeight = Math.Max(1, Me.Height - topMargin - bottomMargin)
+        viewRight = viewLeft + viewWidth
+        viewBottom = viewTop + viewHeight
+        ViewPanel.SetBounds(CInt(viewLeft), CInt(viewTop), CInt(viewWidth), CInt(viewHeight))
+        mainTitleRect = New RectangleF(viewLeft, 0, viewWidth, topMargin)
+        xTitleRect = New RectangleF(viewLeft, viewBottom + bottomMargin / 2, viewWidth, bottomMargin / 2)
+        yTitleRect = New RectangleF(0, viewTop, leftMargin / 4, viewHeight)
+        updateGrid()
+        updateData()
+        Invalidate()
+    End Sub
+
     Public Sub resetData()
         For i As Integer = 0 To MAX_LINES - 1
             lines(i).resetData()

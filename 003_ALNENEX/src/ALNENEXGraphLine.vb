@@ -267,5 +267,16 @@ Partial Public Class ALNENEXGraphLine
         Next
     End Sub
 
+    ''' <summary>
+    ''' Turns data points p1 and p2 into view pixels: x from xMinRange across vsz.X, y from
+    ''' yMinRange at the bottom to yMaxRange at the top of vpHeight.
+    ''' </summary>
+    Private Sub calcDrawLine(ByVal p1 As Integer, ByVal p2 As Integer, ByVal vsz As PointF, ByVal vpHeight As Single)
+        Dim xScale As Single = vsz.X / xRange
+        Dim yScale As Single = vpHeight / (yMaxRange - yMinRange)
+        view(p1) = New PointF((data(p1).X - xMinRange) * xScale, vpHeight - (data(p1).Y - yMinRange) * yScale)
+        view(p2) = New PointF((data(p2).X - xMinRange) * xScale, vpHeight - (data(p2).Y - yMinRange) * yScale)
+    End Sub
+
 
 End Class

@@ -75,6 +75,32 @@ Module modUtil
     Public Const RDG_FREQ As Short = 2
     Public Const RDG_LIFE As Short = 3
 
+    ''' <summary>
+    ''' The reading kinds, as indexes of gdRdgs.
+    ''' </summary>
+    Public Enum enmQPodD
+        Rate = RDG_RATE
+        Thickness = RDG_THK
+        Frequency = RDG_FREQ
+    End Enum
+
+    ''' <summary>
+    ''' The glUnits choices: kÅ thickness, mass, Å thickness.
+    ''' </summary>
+    Public Enum enmUnitsShow
+        Angstrom = 0
+        Gram = 1
+        Kilo = 2
+    End Enum
+
+    ''' <summary>
+    ''' The gnLogType choices that start a new log: overwrite the file, or a file per run number.
+    ''' </summary>
+    Public Enum LogType
+        NOAPPEND = 0
+        NEWFILE = 2
+    End Enum
+
     Public Const UNITS_KA As Short = 0
     Public Const UNITS_NM As Short = 1
     Public Const UNITS_A As Short = 2

@@ -266,6 +266,38 @@ Partial Class remain
         End With
     End Sub
 
+    ''' <summary>
+    ''' Fits the grid to the window's width and the tabs to the room left below it.
+    ''' </summary>
+    Private Sub remain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        If resizing Or WindowState = FormWindowState.Minimized Then Exit Sub
+        resizing = True
+        gridView.Width = ClientSize.Width - 2 * gridView.Left
+        graphTabs.Top = gridView.Bottom + 4
+        graphTabs.Width = ClientSize.Width - 2 * graphTabs.Left
+        graphTabs.Height = Math.Max(100, ClientSize.Height - graphTabs.Top - 4)
+        resizing = False
+    End Sub
+
+    ''' <summary>
+    ''' Fits each graph to its page.
+    ''' </summary>
+    Private Sub graphTabs_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles graphTabs.Resize, rateTab.Resize, thickTab.Resize, freqTab.Resize
+        Dim page As Rectangle = graphTabs.DisplayRectangle
+        rateGraph.SetBounds(3, 3, page.Width - 6, page.Height - 6)
+        thickGraph.SetBounds(3, 3, page.Width - 6, page.Height - 6)
+        freqGraph.SetBounds(3, 3, page.Width - 6, page.Height - 6)
+    End Sub
+
+    Private Sub graphTabs_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles graphTabs.SelectedIndexChanged
+        View = graphTabs.SelectedIndex
+    End Sub
+
+    Private Sub txtRun_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRun.Leave
+        glRunNum = Val(txtRun.Text)
+        txtRun.Text = CStr(glRunNum)
+    End Sub
+
     Sub FormInit()
 
         Try

@@ -123,6 +123,74 @@ Partial Friend Class remain
 
     End Sub
 
+    ''' <summary>
+    ''' Reads each active channel into gdRdgs, gbRdgNew and its grid row, in the units glUnits
+    ''' selects. While a run is on, each sample period adds a point at the elapsed seconds to the
+    ''' channel's line on each graph.
+    ''' </summary>
+    Private Sub GetReadings()
+        Dim aRdg(3) As Double
+        Dim ch, line, rc, g As Integer
+        Dim rate, thick As Double
+        Dim pt(0) As PointF
+        Dim graphs() As ALNENEX.ALNENEXGraph = {rateGraph, thickGraph, freqGraph}
+        Dim elapsed As Integer = Environment.TickCount - startTick
+        Dim addPoint As Boolean = (RunMode = 1) And (elapsed - lastTick >= gnSample * 100)
+
+        If bUpdateQPods Then
+            bUpdateQPods = False
+            For ch = 0 To LAST_CHAN
+                If gbChanActive(ch) Then gQPodV2.Samples(gsChanSN(ch), gnSample)
+            Next ch
+        End If
+        If addPoint Then lastTick = elapsed
+
+        For ch = 0 To LAST_CHAN
+            gbRdgNew(ch) = False
+            If gbChanActive(ch) Then
+                ' 0 is a reading; 8 (crystal failed) is one too, with -1 for the frequency.
+                rc = gQPodV2.GetReading(gsChanSN(ch), aRdg)
+                If rc = 0 Or rc = 8 Then
+                    gbRdgNew(ch) = True
+                    rate = aRdg(RDG_RATE)
+                    thick = aRdg(RDG_THK)
+                    Select Case glUnits
+                        Case 1
+                            ' Å/s and kÅ times g/cm³ give ng/cm²/s and µg/cm² with a factor of 10.
+                            rate = rate * gdDensity(ch) * 10
+                            thick = thick * gdDensity(ch) * 10
+                        Case 2
+                            thick = thick * 1000
+                    End Select
+                    gcRateFilter(ch).Push(rate)
+                    rate = gcRateFilter(ch).Average
+                    gdRdgs(ch, RDG_RATE) = rate
+                    gdRdgs(ch, RDG_THK) = thick
+                    gdRdgs(ch, RDG_FREQ) = aRdg(RDG_FREQ)
+                    gdRdgs(ch, RDG_LIFE) = aRdg(RDG_LIFE)
+                    For line = 0 To gridView.RowCount - 1
+                        If gridView.Rows(line).Cells("id").Value = ch Then
+                            gridView.Rows(line).Cells("rate").Value = rate.ToString(glRateFmt)
+                            gridView.Rows(line).Cells("thick").Value = thick.ToString("0.000")
+                            gridView.Rows(line).Cells("freq").Value = aRdg(RDG_FREQ).ToString("0.0")
+                            gridView.Rows(line).Cells("life").Value = aRdg(RDG_LIFE).ToString("0.0")
+                        End If
+                    Next line
+                    If addPoint Then
+                        ' The frequency graph is in MHz.
+                        Dim values() As Double = {rate, thick, aRdg(RDG_FREQ) / 1000000}
+                        For g = 0 To 2
+                            pt(0) = New PointF(elapsed / 1000, values(g))
+                            graphs(g).lines(ch).enabled = True
+                            graphs(g).appendData(ch, 1, pt, True)
+                            If graphs(g).lines(ch).xAxisScrollFlag Then graphs(g).scrollTo(graphs(g).lines(ch).xScrollMin)
+                        Next g
+                    End If
+                End If
+            End If
+        Next ch
+    End Sub
+
     Private Sub tmrDate_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tmrDate.Tick
 
         'initial conditions for the start of the program
@@ -689,6 +757,78 @@ Partial Friend Class remain
 
         qpodComboLineColor_ApplyChange()
 
+    End Sub
+
+    Private Sub qpodComboLineColor_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+        qpodComboLineColor_ApplyChange()
+    End Sub
+
+    ''' <summary>
+    ''' Gives the lines of all three graphs the saved colours, Line1Color to Line8Color.
+    ''' </summary>
+    Private Sub qpodComboLineColor_ApplyChange()
+        Dim clrs() As Color = {My.Settings.Line1Color, My.Settings.Line2Color, My.Settings.Line3Color, My.Settings.Line4Color, _
+                               My.Settings.Line5Color, My.Settings.Line6Color, My.Settings.Line7Color, My.Settings.Line8Color}
+        rateGraph.setLineColors(clrs)
+        thickGraph.setLineColors(clrs)
+        freqGraph.setLineColors(clrs)
+        rateGraph.Invalidate(True)
+        thickGraph.Invalidate(True)
+        freqGraph.Invalidate(True)
+    End Sub
+
+    ''' <summary>
+    ''' Puts the qpodsRows controls into gridQPods: the qpodsHeader labels in row 0, then one row per
+    ''' channel.
+    ''' </summary>
+    Private Sub initQPodTable()
+        Dim titles() As String = {"Show", "Name", "Serial No.", "Line Color"}
+        Dim col, ind As Integer
+
+        gridQPods.SuspendLayout()
+        gridQPods.RowStyles.Clear()
+        gridQPods.RowCount = 9
+        For col = 0 To QPODS_TABLE_MAXCOL
+            qpodsHeader(col) = New Label
+            qpodsHeader(col).Text = titles(col)
+            qpodsHeader(col).AutoSize = True
+            gridQPods.Controls.Add(qpodsHeader(col), col, 0)
+            For ind = 0 To 7
+                gridQPods.Controls.Add(qpodsRows(ind, col), col, ind + 1)
+            Next ind
+        Next col
+        gridQPods.ResumeLayout()
+        qpodsRowCount = 8
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the grid rows for the shown channels and brings the channel status up to date.
+    ''' </summary>
+    Private Sub rows_Changed()
+        mbChangePending = False
+        FormSize()
+        qpodStatus()
+        remain_Resize(Nothing, Nothing)
+    End Sub
+
+    Private Sub QPodEditEntry(ByVal sender As Object, ByVal e As EventArgs)
+        msEditValue = CType(sender, TextBox).Text
+    End Sub
+
+    ''' <summary>
+    ''' "Name n" names channel n. A blank name is refused and the old one comes back.
+    ''' </summary>
+    Private Sub QPodEditHandler(ByVal sender As Object, ByVal e As EventArgs)
+        Dim txbQpod As TextBox = CType(sender, TextBox)
+        Dim ind As Integer = Integer.Parse(txbQpod.Name.Substring(5))
+
+        If Trim(txbQpod.Text) = "" Then
+            MsgBox("Name can't be blank.")
+            txbQpod.Text = msEditValue
+        Else
+            gsChanName(ind) = Trim(txbQpod.Text)
+            qpodStatus()
+        End If
     End Sub
 
 #End Region
