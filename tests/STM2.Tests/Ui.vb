@@ -1,0 +1,68 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs the tests' form work on one UI thread, as the program runs it, and answers the message
+''' boxes and dialogs that the program opens, keeping their text in Notices.
+''' </summary>
+Public Module Ui
+    Public Notices As New List(Of String)
+    Private host As Form
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                host = New Form()
+                                host.CreateControl()
+                                Dim h As IntPtr = host.Handle
+                                Dim closer As New Windows.Forms.Timer With {.Interval = 200}
+                                AddHandler closer.Tick, AddressOf AnswerDialogs
+                                closer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>
+    ''' Runs action on the UI thread and passes on what it throws.
+    ''' </summary>
+    Public Sub Run(action As Action)
+        If host Is Nothing Then Start()
+        Dim err As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    ''' <summary>
+    ''' Lets the UI thread's timers and messages run for ms milliseconds; call it from Run.
+    ''' </summary>
+    Public Sub Pump(ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        While Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Answers each modal dialog, a message box or a common dialog, with its accept button.
+    ''' </summary>
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal Then
+                Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Notices.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+            End If
+        Next
+    End Sub
+End Module
