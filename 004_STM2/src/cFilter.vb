@@ -54,7 +54,7 @@ Friend Class cFilter
                 Else
                     ' When growing, new slots take the old mean so the average does not jump. For
                     ' example, size 2 holding 4 and 6 grows to 4 holding 4, 6, 5, 5.
-                    For i = lOldLength To mlArraySize
+                    For i = lOldLength + 1 To mlArraySize
                         mdFilterArray(i) = dMean
                     Next
                 End If

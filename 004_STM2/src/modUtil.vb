@@ -264,6 +264,7 @@ Module modUtil
             For lLoop = 0 To LAST_CHAN
                 If gbChanActive(lLoop) Then
                     rc = gQPodV2.Samples(gsChanSN(lLoop), gnSample)
+                    rc = gQPodV2.InitFreq(gsChanSN(lLoop), gdFreqMax, gdFreqMin, gdFreqInit)
                 End If
             Next
 

@@ -50,7 +50,7 @@ Partial Friend Class remain
 
                 glIniVer = .ReadIniStr(sSection, "IniVer", "0")
                 gnOnTop = .ReadIniStr(sSection, "OnTop", "0")
-                gbEditLocked = CBool(.ReadIniStr(sSection, "Locked", "0"))
+                gbEditLocked = If(CBool(.ReadIniStr(sSection, "Locked", "0")), 1, 0)
                 glRunNum = .ReadIniStr(sSection, "RunNum", "1")
                 glUnits = .ReadIniStr(sSection, "Units", "0")
                 glRate = .ReadIniStr(sSection, "Rate", "0")

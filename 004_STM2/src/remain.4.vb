@@ -170,7 +170,7 @@ Partial Class remain
 
             With freqGraph
                 My.Settings.freqGraphTitle = .mainTitle
-                My.Settings.thickSolidYZero = .yGridSolidZero
+                My.Settings.freqSolidYZero = .yGridSolidZero
                 My.Settings.freqGraphYMin = .lines(0).yMinRange
                 My.Settings.freqGraphYMax = .lines(0).yMaxRange
                 My.Settings.freqGraphXGridResolution = .xGridResolution
@@ -225,6 +225,7 @@ Partial Class remain
                 End If
             Next
             gridView_SetHeight()
+            EditLocked = (gbEditLocked <> 0)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try
@@ -341,6 +342,7 @@ Partial Class remain
             ' gnSample is in tenths of a second, so the log interval in seconds is multiple *
             ' sample / 10. Sample 5 and multiple 4 give 2.0 s.
             gdLogInterval = glLogMultiple * gnSample * 0.1
+            EditLocked = (gbEditLocked <> 0)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try

@@ -483,6 +483,7 @@ Partial Friend Class remain
         If Not System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "\captures") Then
             System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath + "\captures")
         End If
+        If My.Settings.captureFolder = "" Then My.Settings.captureFolder = My.Application.Info.DirectoryPath + "\captures"
         'change the current priority of the STM2 to high.
         System.Diagnostics.Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.High
 

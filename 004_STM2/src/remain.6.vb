@@ -122,6 +122,75 @@ Partial Friend Class remain
         End With
     End Sub
 
+    Private Sub cmdFSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _cmdFSwitch_0.Click, _cmdFSwitch_1.Click
+        cmdFSwitch_Clicked(CShort(Array.IndexOf(cmdFSwitch, sender)))
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        InitQpods()
+    End Sub
+
+    Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
+        frmAbout.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Returns a screen image of the window showing the given view.
+    ''' </summary>
+    Private Function ViewImage(ByVal nView As Integer) As Bitmap
+        View = nView
+        Application.DoEvents()
+        bmImage = New Bitmap(Width, Height)
+        Using g As Graphics = Graphics.FromImage(bmImage)
+            g.CopyFromScreen(Location, Point.Empty, Size)
+        End Using
+        ViewImage = bmImage
+    End Function
+
+    ''' <summary>
+    ''' Saves the view's image as a JPG named by the view and the time in the capture folder.
+    ''' </summary>
+    Private Sub SaveViewImage(ByVal nView As Integer)
+        screenImage = ViewImage(nView)
+        Using fs As New IO.FileStream(My.Settings.captureFolder & "\STM2 " & graphTabs.TabPages(nView).Text & " " & Now.ToString("yyyyMMdd HHmmss") & ".jpg", IO.FileMode.Create)
+            screenImage.Save(fs, Imaging.ImageFormat.Jpeg)
+        End Using
+    End Sub
+
+    Private Sub CurentViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurentViewToolStripMenuItem.Click
+        SaveViewImage(View)
+    End Sub
+
+    Private Sub AllViewsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllViewsToolStripMenuItem.Click
+        Dim current As Integer = View
+        For screenImageIndex = VIEW_STM To VIEW_FREQ
+            SaveViewImage(screenImageIndex)
+        Next
+        View = current
+    End Sub
+
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        Dim dlg As New PrintDialog
+        Prt = New Printing.PrintDocument
+        AddHandler Prt.PrintPage, AddressOf Prt_PrintPage
+        dlg.Document = Prt
+        If dlg.ShowDialog() = DialogResult.OK Then
+            selectedPrinter = dlg.PrinterSettings
+            Page = Prt.DefaultPageSettings
+            printView = PRINT_CURRENT
+            Prt.Print()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Prints the view's image, scaled to fit the margins.
+    ''' </summary>
+    Private Sub Prt_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+        Dim img As Bitmap = ViewImage(If(printView = PRINT_CURRENT, View, printView))
+        Dim scale As Single = Math.Min(e.MarginBounds.Width / img.Width, e.MarginBounds.Height / img.Height)
+        e.Graphics.DrawImage(img, e.MarginBounds.Left, e.MarginBounds.Top, img.Width * scale, img.Height * scale)
+    End Sub
+
     Private Sub GraphSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GraphSettingsToolStripMenuItem.Click
         GraphSet.Show()
     End Sub
@@ -134,7 +203,7 @@ Partial Friend Class remain
         SampleSettings.Show()
     End Sub
 
-    Private Sub freqGraph_EditControl(ByVal sender As System.Windows.Forms.Control)
+    Private Sub freqGraph_EditControl(ByVal sender As System.Windows.Forms.Control) Handles freqGraph.EditControl
         ' TopMost keeps the graph settings window in front of this form.
         GraphSet.TopMost = True
         GraphSet.Show()
@@ -238,12 +307,12 @@ Partial Friend Class remain
     ''' <summary>
     ''' Runs when a grid text editor loses focus. The text is stored first, then range-checked and
     ''' sent to the device; if either fails, the field is set back to the value saved in
-    ''' msEditValue. Only rows 0 to 7 map to channels.
+    ''' msEditValue. The row's channel is the one in its id cell.
     ''' </summary>
     Private Sub ParamEditHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim tb As TextBox = CType(sender, TextBox)
         Dim gridRow As Integer = gridView.CurrentCell.RowIndex
-        Dim rowIndex As Integer = gridRow
+        Dim rowIndex As Integer = gridView.Rows(gridRow).Cells("id").Value
 
         Try
             Dim Value As String = ""

@@ -1,10 +1,12 @@
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the tests' form work on one UI thread, as the program runs it, and answers the message
 ''' boxes and dialogs that the program opens, keeping their text in Notices.
 ''' </summary>
-Public Module Ui
+Friend Module Ui
     Public Notices As New List(Of String)
     Private host As Form
 
@@ -56,6 +58,30 @@ Public Module Ui
     ''' <summary>
     ''' Answers each modal dialog, a message box or a common dialog, with its accept button.
     ''' </summary>
+    ''' <summary>
+    ''' Shows the program's main window once, as MyApplication does, and lets its first tick run;
+    ''' then, as Open Configuration does, reads the shipped setup file into it again.
+    ''' </summary>
+    Public Function Main() As remain
+        Dim f As remain = STM2.My.MyProject.Forms.remain
+        If Not f.Visible Then
+            f.Show()
+            Pump(1500)
+        End If
+        f.IniRead(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg"))
+        f.FormInit()
+        f.View = VIEW_STM
+        Notices.Clear()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event as its On... method does, e.g. Raise(box, "OnLeave").
+    ''' </summary>
+    Public Sub Raise(c As Control, method As String, Optional args As EventArgs = Nothing)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(args, EventArgs.Empty)})
+    End Sub
+
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal Then
