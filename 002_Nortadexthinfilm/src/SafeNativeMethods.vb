@@ -64,7 +64,7 @@ Public Class SafeNativeMethods
     'Interface to Silicon Labs CP2101 API
     Private Declare Function SI64_GetNumDevices Lib "SiUSBXp64.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
     Private Declare Function SI64_GetProductString Lib "SiUSBXp64.dll" Alias "SI_GetProductString" (ByVal dwDeviceNum As Integer, ByRef lpvDeviceString As Byte, ByVal dwFlags As Integer) As Short
-    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumbe" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
     Private Declare Function SI64_SetTimeouts Lib "SiUSBXp64.dll" Alias "SI_SetTimeouts" (ByVal dwReadTimeout As Integer, ByVal dwWriteTimeout As Integer) As Short
     Private Declare Function SI64_GetTimeouts Lib "SiUSBXp64.dll" Alias "SI_GetTimeouts" (ByRef lpdwReadTimeout As Integer, ByRef lpdwWriteTimeout As Integer) As Short
     Private Declare Function SI64_Open Lib "SiUSBXp64.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As Integer) As Short
@@ -72,7 +72,7 @@ Public Class SafeNativeMethods
     Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
     Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
     Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
-    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemmlStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
     Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
     Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
     Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
@@ -86,7 +86,7 @@ Public Class SafeNativeMethods
     'Interface to Silicon Labs CP2101 API
     Private Declare Function SI32_GetNumDevices Lib "SiUSBXp32.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
     Private Declare Function SI32_GetProductString Lib "SiUSBXp32.dll" Alias "SI_GetProductString" (ByVal dwDeviceNum As Integer, ByRef lpvDeviceString As Byte, ByVal dwFlags As Integer) As Short
-    Private Declare Function SI32_GetPartNumber Lib "SiUSBXp32.dll" Alias "SI_GetPartNumbe" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Private Declare Function SI32_GetPartNumber Lib "SiUSBXp32.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
     Private Declare Function SI32_SetTimeouts Lib "SiUSBXp32.dll" Alias "SI_SetTimeouts" (ByVal dwReadTimeout As Integer, ByVal dwWriteTimeout As Integer) As Short
     Private Declare Function SI32_GetTimeouts Lib "SiUSBXp32.dll" Alias "SI_GetTimeouts" (ByRef lpdwReadTimeout As Integer, ByRef lpdwWriteTimeout As Integer) As Short
     Private Declare Function SI32_Open Lib "SiUSBXp32.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As Integer) As Short
@@ -94,7 +94,7 @@ Public Class SafeNativeMethods
     Private Declare Function SI32_SetBaudRate Lib "SiUSBXp32.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
     Private Declare Function SI32_SetLineControl Lib "SiUSBXp32.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
     Private Declare Function SI32_SetFlowControl Lib "SiUSBXp32.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
-    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemmlStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
     Private Declare Function SI32_Read Lib "SiUSBXp32.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
     Public Declare Function SI32_Write Lib "SiUSBXp32.dll" Alias "SI_Write" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
     Private Declare Function SI32_FlushBuffers Lib "SiUSBXp32.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
