@@ -9,6 +9,7 @@ Imports System.Threading
 Friend Module Ui
     Public Notices As New List(Of String)
     Private host As Form
+    Private answered As Form
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
@@ -68,6 +69,7 @@ Friend Module Ui
             f.Show()
             Pump(1500)
         End If
+        If glRunMode <> MODE_STOP Then f._cmdFSwitch_0.PerformClick()
         f.IniRead(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg"))
         f.FormInit()
         f.View = VIEW_STM
@@ -87,7 +89,9 @@ Friend Module Ui
             If f.Modal Then
                 Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Notices.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
-                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                ' A dialog that its accept button left open, such as a file dialog with no file, is cancelled.
+                If f.AcceptButton Is Nothing Or f Is answered Then f.Close() Else f.AcceptButton.PerformClick()
+                answered = f
             End If
         Next
     End Sub
