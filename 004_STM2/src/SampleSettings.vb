@@ -78,15 +78,15 @@ Public Class SampleSettings
                 End If
             End With
 
-            If gsCurrentLogFile <> Nothing Then
+            If currentLogFile <> Nothing Then
                 Dim find As Integer
-                find = gsCurrentLogFile.LastIndexOf("\")
+                find = currentLogFile.LastIndexOf("\")
                 If find >= 0 Then
-                    txtFileName.Text = gsCurrentLogFile.Substring(find + 1)
+                    txtFileName.Text = currentLogFile.Substring(find + 1)
                 Else
-                    txtFileName.Text = gsCurrentLogFile
+                    txtFileName.Text = currentLogFile
                 End If
-                ToolTips.SetToolTip(txtFileName, gsCurrentLogFile)
+                ToolTips.SetToolTip(txtFileName, currentLogFile)
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)

@@ -170,7 +170,7 @@ Partial Friend Class remain
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        Dim dlg As New PrintDialog
+        Dim dlg As New PrintDialog With {.UseEXDialog = True}
         Prt = New Printing.PrintDocument
         AddHandler Prt.PrintPage, AddressOf Prt_PrintPage
         dlg.Document = Prt
