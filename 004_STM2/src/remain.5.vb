@@ -799,7 +799,6 @@ Partial Friend Class remain
             Next ind
         Next col
         gridQPods.ResumeLayout()
-        qpodsRowCount = 8
     End Sub
 
     ''' <summary>
