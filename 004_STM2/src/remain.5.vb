@@ -133,7 +133,6 @@ Partial Friend Class remain
         Dim ch, line, rc, g As Integer
         Dim rate, thick As Double
         Dim pt(0) As PointF
-        Dim graphs() As ALNENEX.ALNENEXGraph = {rateGraph, thickGraph, freqGraph}
         Dim elapsed As Integer = Environment.TickCount - startTick
         Dim addPoint As Boolean = (RunMode = 1) And (elapsed - lastTick >= gnSample * 100)
 
@@ -178,6 +177,7 @@ Partial Friend Class remain
                     Next line
                     If addPoint Then
                         ' The frequency graph is in MHz.
+                        Dim graphs() As ALNENEX.ALNENEXGraph = {rateGraph, thickGraph, freqGraph}
                         Dim values() As Double = {rate, thick, aRdg(RDG_FREQ) / 1000000}
                         For g = 0 To 2
                             pt(0) = New PointF(elapsed / 1000, values(g))

@@ -7,7 +7,7 @@ Public Class ProgramTests
                    Dim main As remain = Ui.Main()
                    Dim cfg As String = IO.Path.Combine(temp, "stm2-in.cfg")
                    Dim saved As String = "stm2-saved.cfg"
-                   Dim text As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg")) _
+                   Dim text As String = IO.File.ReadAllText(Ui.ShippedSetup) _
                        .Replace("RunNum=1", "RunNum=42").Replace("Rate Graph Title=Rate", "Rate Graph Title=Deposition") _
                        .Replace("Sensor 2=Sensor 2;1000;100;10000;;False", "Sensor 2=Gold;19300;381;8500;AB12;True")
                    IO.File.WriteAllText(cfg, text)

@@ -47,7 +47,7 @@ Public Class SlipTests
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
                    Dim cfg As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-locked.cfg")
-                   IO.File.WriteAllText(cfg, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg")) _
+                   IO.File.WriteAllText(cfg, IO.File.ReadAllText(Ui.ShippedSetup) _
                        .Replace("Locked=0", "Locked=1").Replace("Sensor 1;1000;100;10000;;False", "Sensor 1;1000;100;10000;;True"))
                    STM2.My.MySettings.Default.Setup = cfg
                    ' Open Configuration; its file dialog is cancelled, so the current setup file is read.

@@ -8,6 +8,10 @@ Imports System.Threading
 ''' </summary>
 Friend Module Ui
     Public Notices As New List(Of String)
+    ''' <summary>
+    ''' The setup file that the build places beside the program.
+    ''' </summary>
+    Public ReadOnly ShippedSetup As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg")
     Private host As Form
     Private answered As Form
 
@@ -70,7 +74,7 @@ Friend Module Ui
             Pump(1500)
         End If
         If glRunMode <> MODE_STOP Then f._cmdFSwitch_0.PerformClick()
-        f.IniRead(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STM2.cfg"))
+        f.IniRead(ShippedSetup)
         f.FormInit()
         f.View = VIEW_STM
         Notices.Clear()
