@@ -66,7 +66,7 @@ Partial Friend Class remain
             Else
                 ' A bare file name is always read from the application folder, even though the
                 ' existence check looked in the current folder.
-                If Not My.Settings.Setup.Contains("\") Then
+                If Not My.Settings.Setup.Contains(IO.Path.DirectorySeparatorChar) Then
                     My.Settings.Setup = (My.Application.Info.DirectoryPath & "\" & My.Settings.Setup)
                 End If
                 IniRead(My.Settings.Setup)

@@ -19,9 +19,9 @@ Partial Class remain
             ' An empty name skips the INI file, but the user settings further down are still
             ' written.
             If (sFileName <> "") Then
-                ' A name with no backslash is placed in the application folder. Any name
-                ' containing a backslash is used as given, relative or not.
-                If (Not sFileName.Contains("\")) Then sFileName = My.Application.Info.DirectoryPath & "\" & sFileName
+                ' A name with no folder separator is placed in the application folder. Any name
+                ' containing one is used as given, relative or not.
+                If (Not sFileName.Contains(IO.Path.DirectorySeparatorChar)) Then sFileName = My.Application.Info.DirectoryPath & "\" & sFileName
                 errMsg = "[Application]" & ControlChars.NewLine
                 ' Packs the version into one number, Major*100 + Minor*10 + Revision. For example,
                 ' version 2.3.4 gives 234.

@@ -802,12 +802,11 @@ Partial Friend Class remain
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the grid rows for the shown channels and brings the channel status up to date.
+    ''' Rebuilds the grid rows for the shown channels.
     ''' </summary>
     Private Sub rows_Changed()
         mbChangePending = False
         FormSize()
-        qpodStatus()
         remain_Resize(Nothing, Nothing)
     End Sub
 

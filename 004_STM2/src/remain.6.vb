@@ -111,8 +111,8 @@ Partial Friend Class remain
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 If "" <> sf.FileName Then
                     Dim path As String = .FileName
-                    Dim n As Integer = path.LastIndexOf("\")
-                    ' A path with no backslash, or one only at the start, is stored as chosen.
+                    Dim n As Integer = path.LastIndexOf(IO.Path.DirectorySeparatorChar)
+                    ' A path with no folder separator, or one only at the start, is stored as chosen.
                     If n > 0 Then
                         path = path.Substring(0, n)
                     End If

@@ -29,6 +29,25 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub SetupFileWithShownChannelsLoadsBeforeAnySearch()
+        Ui.Run(Sub()
+                   Dim main As remain = Ui.Main()
+                   Dim cfg As String = IO.Path.Combine(temp, "stm2-shown.cfg")
+                   IO.File.WriteAllText(cfg, IO.File.ReadAllText(Ui.ShippedSetup) _
+                       .Replace("Sensor 1;1000;100;10000;;False", "Sensor 1;1000;100;10000;;True") _
+                       .Replace("Sensor 3;1000;100;10000;;False", "Sensor 3;1000;100;10000;AB12;True"))
+                   ' As at start: no serial number read yet, and no search run.
+                   gQPodV2 = New Nortadex.thinfilm.STM2
+                   gsChanSN = New String(7) {}
+
+                   main.IniRead(cfg)
+                   Assert.Empty(Ui.Notices)
+                   Assert.Equal({"", "", "AB12", "", "", "", "", ""}, gsChanSN)
+                   Assert.Equal({"0", "2"}, main.gridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("id").Value))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShowBoxAddsAndRemovesTheChannelsGridRow()
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
