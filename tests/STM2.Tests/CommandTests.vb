@@ -82,13 +82,16 @@ Public Class CommandTests
     End Sub
 
     <Fact>
-    Public Sub JpgCommandsSaveTheCurrentViewAndEachView()
+    Public Sub JpgFolderChosenIsKeptAndJpgCommandsSaveTheCurrentViewAndEachViewThere()
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
                    Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-captures")
                    If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
                    IO.Directory.CreateDirectory(folder)
                    STM2.My.MySettings.Default.captureFolder = folder
+                   ' Select JPG Folder opens in the capture folder and is accepted there.
+                   main.SaveInFolderToolStripMenuItem.PerformClick()
+                   Assert.Equal(folder, STM2.My.MySettings.Default.captureFolder)
                    main.View = VIEW_RATE
 
                    main.CurentViewToolStripMenuItem.PerformClick()

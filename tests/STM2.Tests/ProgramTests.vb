@@ -25,6 +25,12 @@ Public Class ProgramTests
                    ' A bare name is saved in the program's folder, and IniWrite gives back the path.
                    main.IniWrite(saved)
                    Assert.Equal(text, IO.File.ReadAllText(saved))
+                   ' A full path is saved as given.
+                   Dim full As String = IO.Path.Combine(temp, "stm2-full.cfg")
+                   IO.File.Delete(full)
+                   main.IniWrite(full)
+                   Assert.Empty(Ui.Notices)
+                   Assert.Equal(text, IO.File.ReadAllText(full))
                End Sub)
     End Sub
 

@@ -43,35 +43,6 @@ Public Class SlipTests
     End Sub
 
     <Fact>
-    Public Sub SetupSavedToAFullPathLandsThere()
-        Ui.Run(Sub()
-                   Dim main As remain = Ui.Main()
-                   Dim cfg As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-full.cfg")
-                   IO.File.Delete(cfg)
-                   main.IniWrite(cfg)
-                   Assert.Empty(Ui.Notices)
-                   Assert.Equal(IO.File.ReadAllText(Ui.ShippedSetup), IO.File.ReadAllText(cfg))
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SelectJpgFolderKeepsTheChosenFolderAndCapturesLandThere()
-        Ui.Run(Sub()
-                   Dim main As remain = Ui.Main()
-                   Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-chosen")
-                   If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
-                   IO.Directory.CreateDirectory(folder)
-                   STM2.My.MySettings.Default.captureFolder = folder
-                   ' The dialog opens in the capture folder and is accepted there.
-                   main.SaveInFolderToolStripMenuItem.PerformClick()
-                   Assert.Equal(folder, STM2.My.MySettings.Default.captureFolder)
-                   main.View = VIEW_RATE
-                   main.CurentViewToolStripMenuItem.PerformClick()
-                   Assert.Single(IO.Directory.GetFiles(folder, "STM2 Rate *.jpg"))
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub EditLockFromTheSetupFileIsInEffectAndDisplaySettingsOpens()
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
