@@ -133,6 +133,8 @@ Public Class STM2
             mlCommStatus = 0
         Catch ex As COMException
             success = False
+            ' A message not listed below is a communication error.
+            mlCommStatus = QPOD_ERROR.QPOD_COMMERR
             If ex.Message = "Timeout waiting for slave to respond." Then
                 mlCommStatus = 2
             End If
@@ -213,16 +215,19 @@ Public Class STM2
                             mlNumSTM2s = CShort(mlNumSTM2s + 1)
                             Qpods(nort).Opened = True
                             Qpods(nort).SerNum = snBuf
-                            ' The serial goes into the first empty entry of SNArray. If no entry
-                            ' is free, the unit is still counted in the return value but not
-                            ' listed.
-                            For n = 0 To SNArray.Length - 1
-                                If (SNArray(n) = vbNullString) Then
-                                    SNArray(n) = Qpods(nort).SerNum
-                                    Exit For
-                                End If
-                            Next
-                            istat = Samples(snBuf, CInt(Qpods(nort).Period))
+                            ' The serial goes into the first empty entry of SNArray. If no array
+                            ' is passed or no entry is free, the unit is still counted in the
+                            ' return value but not listed.
+                            If Not IsNothing(SNArray) Then
+                                For n = 0 To SNArray.Length - 1
+                                    If (SNArray(n) = vbNullString) Then
+                                        SNArray(n) = Qpods(nort).SerNum
+                                        Exit For
+                                    End If
+                                Next
+                            End If
+                            ' A period of 1/4 s is one count.
+                            istat = Samples(snBuf, CInt(Qpods(nort).Period * 4))
                             Dim y As String = ""
                             If (CommStm2(nort, "a", y)) Then
                                 If (y = "@") Then
@@ -276,9 +281,10 @@ Public Class STM2
         ' The caller's serial number is upper-cased and trimmed, but the stored SerNum is compared
         ' as the unit sent it, so a match needs the unit to report it in that form.
         SN = SN.ToUpper().Trim()
-        ' A repeat of the previous serial number returns the cached slot without rescanning the
-        ' table. A new one clears the cache first, so a miss returns 0.
-        If (psn <> SN) Then
+        ' A repeat of the previous serial number returns the cached slot while that slot still holds
+        ' it. A new one, or one that a later FindSTM2 moved or dropped, clears the cache first and
+        ' rescans, so a miss returns 0.
+        If (psn <> SN) OrElse (Qpods(kount).SerNum <> SN) Then
             kount = 0
             psn = Nothing
 
@@ -325,6 +331,7 @@ Public Class STM2
         Static rdgStatus As Integer
         Dim bSuccess As Boolean = True
         Dim returncode As Integer = 0
+        Dim failStatus As Integer
         Dim nort As Short
         Dim response1 As String = ""
         Dim response0 As String = ""
@@ -332,18 +339,23 @@ Public Class STM2
         Dim response3 As String = ""
 
         ' Rate, thickness, frequency and life are four separate exchanges, and all must succeed
-        ' before any value is stored.
+        ' before any value is stored. A failure returns the status of the last failed exchange,
+        ' since a later exchange that succeeds clears mlCommStatus.
         If Not (CommStm2(SN, "S", response1)) Then
             bSuccess = False
+            failStatus = mlCommStatus
         End If
         If Not (CommStm2(SN, "T", response0)) Then
             bSuccess = False
+            failStatus = mlCommStatus
         End If
         If Not (CommStm2(SN, "U", response2)) Then
             bSuccess = False
+            failStatus = mlCommStatus
         End If
         If Not (CommStm2(SN, "V", response3)) Then
             bSuccess = False
+            failStatus = mlCommStatus
         End If
 
         If bSuccess Then ' Element of QPODS array in which to store returned values
@@ -374,7 +386,7 @@ Public Class STM2
                 returncode = QPOD_ERROR.QPOD_BADSERNUM
             End If
         Else
-            returncode = mlCommStatus
+            returncode = failStatus
         End If
         Return returncode
     End Function
@@ -424,12 +436,12 @@ Public Class STM2
             ' The three settings are sent in order, and sending stops at the first failure. A
             ' failed "F" or "J" therefore leaves the earlier values already set on the unit while
             ' the cached values stay unchanged. For example, 1.0, 1.0 and 100.0 go out as "E=1",
-            ' "F=1" and "J=100".
-            If Not (CommStm2(SN, "E=" & Density.ToString, response)) Then
+            ' "F=1" and "J=100", with "." as the decimal point in any culture.
+            If Not (CommStm2(SN, "E=" & Density.ToString(Globalization.CultureInfo.InvariantCulture), response)) Then
                 returncode = mlCommStatus
-            ElseIf Not (CommStm2(SN, "F=" & ZFactor.ToString, response)) Then
+            ElseIf Not (CommStm2(SN, "F=" & ZFactor.ToString(Globalization.CultureInfo.InvariantCulture), response)) Then
                 returncode = mlCommStatus
-            ElseIf Not (CommStm2(SN, "J=" & Tooling.ToString, response)) Then
+            ElseIf Not (CommStm2(SN, "J=" & Tooling.ToString(Globalization.CultureInfo.InvariantCulture), response)) Then
                 returncode = mlCommStatus
             End If
 
@@ -457,7 +469,7 @@ Public Class STM2
         Dim nort As Integer = indexOf(sn)
         Dim returncode As Integer = QPOD_ERROR.QPOD_XTALFAIL
 
-        If nort >= 0 Then
+        If nort > 0 Then
             returncode = QPOD_ERROR.QPOD_SUCCESS
             mlCommStatus = QPOD_ERROR.QPOD_SUCCESS
 
@@ -565,6 +577,8 @@ Public Class STM2
 
         For actindex = 1 To MAX_QPODS ' loop through sensors
             If Qpods(actindex).Opened Then
+                ' Cleared for each unit, so a crystal failure raises no values of another unit.
+                Array.Clear(aRdg, 0, aRdg.Length)
                 Dim rtnCode As Integer = GetReading(Qpods(actindex).SerNum, aRdg)
                 ' Only success and QPOD_XTALFAIL raise QpodReading, and for XTALFAIL the frequency
                 ' slot is -1.

@@ -62,21 +62,23 @@ Public Class SafeNativeMethods
 #Region "64-Bit Implementation"
 
     'Interface to Silicon Labs CP2101 API
+    ' Handles and the overlapped pointer are pointer-sized here. The Integer handles of the
+    ' wrappers below convert to and from IntPtr; a Windows handle keeps its value in 32 bits.
     Private Declare Function SI64_GetNumDevices Lib "SiUSBXp64.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
     Private Declare Function SI64_GetProductString Lib "SiUSBXp64.dll" Alias "SI_GetProductString" (ByVal dwDeviceNum As Integer, ByRef lpvDeviceString As Byte, ByVal dwFlags As Integer) As Short
-    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As IntPtr, ByRef lpPartNum As Byte) As Short
     Private Declare Function SI64_SetTimeouts Lib "SiUSBXp64.dll" Alias "SI_SetTimeouts" (ByVal dwReadTimeout As Integer, ByVal dwWriteTimeout As Integer) As Short
     Private Declare Function SI64_GetTimeouts Lib "SiUSBXp64.dll" Alias "SI_GetTimeouts" (ByRef lpdwReadTimeout As Integer, ByRef lpdwWriteTimeout As Integer) As Short
-    Private Declare Function SI64_Open Lib "SiUSBXp64.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As Integer) As Short
-    Private Declare Function SI64_Close Lib "SiUSBXp64.dll" Alias "SI_Close" (ByVal cyHandle As Integer) As Short
-    Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
-    Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
-    Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
-    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
-    Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
-    Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
-    Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
-    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI64_Open Lib "SiUSBXp64.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As IntPtr) As Short
+    Private Declare Function SI64_Close Lib "SiUSBXp64.dll" Alias "SI_Close" (ByVal cyHandle As IntPtr) As Short
+    Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As IntPtr, ByVal dwBaudRate As Integer) As Short
+    Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As IntPtr, ByVal wLineControl As Short) As Short
+    Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As IntPtr, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
+    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As IntPtr, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As IntPtr, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As IntPtr) As Short
+    Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As IntPtr, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As IntPtr) As Short
+    Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As IntPtr, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
+    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As IntPtr, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
 
 #End Region
 
@@ -377,8 +379,8 @@ L0:
         ' outside the Try, so a Nothing array throws to the caller.
         dwNumBytesToWrite = UBound(byByte) + 1
 
-        ' Any exception inside the Try is dropped, and the return is whatever iReturn last
-        ' held. Unlike tx, this method never updates mlStatus.
+        ' An exception inside the Try, such as an array too long for byMsg, returns
+        ' SI_INVALID_REQUEST_LENGTH. Unlike tx, this method never updates mlStatus.
         Try
             iReturn = SI_FlushBuffers(USBHandle, 1, 1)
             If iReturn = 0 Then
@@ -395,6 +397,7 @@ L0:
                 iReturn = 255
             End If
         Catch ex As Exception
+            iReturn = SI_INVALID_REQUEST_LENGTH
         End Try
 
         txByte = iReturn

@@ -1,7 +1,8 @@
 /* Stand-in for SiUSBXp64.dll, the Silicon Labs USBXpress driver DLL, which Mono loads as
  * libSiUSBXp64.so. It serves one loopback device: a serial number and a product id, and a read
  * gives back what was written and not yet read. Flushing the receive side drops what is still
- * unread, so each tx (flush, then write) leaves just its own text for the next rx. */
+ * unread, so each tx (flush, then write) leaves just its own text for the next rx. Handles and the
+ * overlapped pointer are pointer-sized, as in the driver. */
 #include <stdint.h>
 #include <string.h>
 
@@ -14,7 +15,7 @@ static const char *serial = "LOOP0001", *description = "USBXpress loopback", *vi
 static int opened, readTimeout, writeTimeout, queued;
 static uint8_t queue[4096];
 
-static int bad(int32_t h) { return !opened || h != HANDLE; }
+static int bad(intptr_t h) { return !opened || h != HANDLE; }
 
 int16_t SI_GetNumDevices(int32_t *lpdwNumDevices)
 {
@@ -29,7 +30,7 @@ int16_t SI_GetProductString(int32_t dwDeviceNum, char *lpvDeviceString, int32_t 
     return SI_SUCCESS;
 }
 
-int16_t SI_GetPartNumber(int32_t cyHandle, uint8_t *lpPartNum)
+int16_t SI_GetPartNumber(intptr_t cyHandle, uint8_t *lpPartNum)
 {
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
     *lpPartNum = 1;
@@ -50,7 +51,7 @@ int16_t SI_GetTimeouts(int32_t *lpdwReadTimeout, int32_t *lpdwWriteTimeout)
     return SI_SUCCESS;
 }
 
-int16_t SI_Open(int32_t dwDevice, int32_t *cyHandle)
+int16_t SI_Open(int32_t dwDevice, intptr_t *cyHandle)
 {
     if (dwDevice != 0) return SI_DEVICE_NOT_FOUND;
     opened = 1;
@@ -59,39 +60,39 @@ int16_t SI_Open(int32_t dwDevice, int32_t *cyHandle)
     return SI_SUCCESS;
 }
 
-int16_t SI_Close(int32_t cyHandle)
+int16_t SI_Close(intptr_t cyHandle)
 {
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
     opened = 0;
     return SI_SUCCESS;
 }
 
-int16_t SI_SetBaudRate(int32_t cyHandle, int32_t dwBaudRate)
+int16_t SI_SetBaudRate(intptr_t cyHandle, int32_t dwBaudRate)
 {
     (void)dwBaudRate;
     return bad(cyHandle) ? SI_INVALID_HANDLE : SI_SUCCESS;
 }
 
-int16_t SI_SetLineControl(int32_t cyHandle, int16_t wLineControl)
+int16_t SI_SetLineControl(intptr_t cyHandle, int16_t wLineControl)
 {
     (void)wLineControl;
     return bad(cyHandle) ? SI_INVALID_HANDLE : SI_SUCCESS;
 }
 
-int16_t SI_SetFlowControl(int32_t cyHandle, uint8_t cts, uint8_t rts, uint8_t dtr, uint8_t dsr, uint8_t dcd, uint8_t xonXoff)
+int16_t SI_SetFlowControl(intptr_t cyHandle, uint8_t cts, uint8_t rts, uint8_t dtr, uint8_t dsr, uint8_t dcd, uint8_t xonXoff)
 {
     (void)cts; (void)rts; (void)dtr; (void)dsr; (void)dcd; (void)xonXoff;
     return bad(cyHandle) ? SI_INVALID_HANDLE : SI_SUCCESS;
 }
 
-int16_t SI_GetModemStatus(int32_t cyHandle, uint8_t *lpModemStatus)
+int16_t SI_GetModemStatus(intptr_t cyHandle, uint8_t *lpModemStatus)
 {
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
     *lpModemStatus = 0;
     return SI_SUCCESS;
 }
 
-int16_t SI_Read(int32_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToRead, int32_t *lpdwBytesReturned, int32_t lpOverlapped)
+int16_t SI_Read(intptr_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToRead, int32_t *lpdwBytesReturned, intptr_t lpOverlapped)
 {
     (void)lpOverlapped;
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
@@ -103,7 +104,7 @@ int16_t SI_Read(int32_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToRead, int3
     return SI_SUCCESS;
 }
 
-int16_t SI_Write(int32_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToWrite, int32_t *lpdwBytesWritten, int32_t lpOverlapped)
+int16_t SI_Write(intptr_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToWrite, int32_t *lpdwBytesWritten, intptr_t lpOverlapped)
 {
     (void)lpOverlapped;
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
@@ -114,7 +115,7 @@ int16_t SI_Write(int32_t cyHandle, uint8_t *lpBuffer, int32_t dwBytesToWrite, in
     return SI_SUCCESS;
 }
 
-int16_t SI_FlushBuffers(int32_t cyHandle, uint8_t *lpFlushTx, uint8_t *lpFlushRx)
+int16_t SI_FlushBuffers(intptr_t cyHandle, uint8_t *lpFlushTx, uint8_t *lpFlushRx)
 {
     (void)lpFlushTx;
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
@@ -122,7 +123,7 @@ int16_t SI_FlushBuffers(int32_t cyHandle, uint8_t *lpFlushTx, uint8_t *lpFlushRx
     return SI_SUCCESS;
 }
 
-int16_t SI_CheckRXQueue(int32_t cyHandle, int32_t *lpdwNumBytesInQueue, int32_t *lpdwQueueStatus)
+int16_t SI_CheckRXQueue(intptr_t cyHandle, int32_t *lpdwNumBytesInQueue, int32_t *lpdwQueueStatus)
 {
     if (bad(cyHandle)) return SI_INVALID_HANDLE;
     *lpdwNumBytesInQueue = queued;

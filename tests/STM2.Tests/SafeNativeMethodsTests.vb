@@ -12,12 +12,17 @@ Public Class SafeNativeMethodsTests
     <Fact>
     Public Sub TextSentWithTxComesBackThroughRx()
         Dim usb As New Nortadex.thinfilm.SafeNativeMethods
-        Dim handle As Integer
+        ' The driver's handle is pointer-sized; the Integer after the handle stays as it was.
+        Dim held() As Integer = {0, -1}
         Dim reply As String = ""
-        Assert.Equal(0, usb.open(0, handle))
-        Assert.Equal(0, usb.tx(handle, "a line"))
-        Assert.Equal(0, usb.rx(handle, reply))
-        Assert.Equal(0, usb.close(handle))
+        Dim part, modem As Byte
+        Assert.Equal(0, usb.open(0, held(0)))
+        Assert.Equal(-1, held(1))
+        Assert.Equal(0, usb.SI_GetPartNumber(held(0), part))
+        Assert.Equal(0, usb.SI_GetModemmlStatus(held(0), modem))
+        Assert.Equal(0, usb.tx(held(0), "a line"))
+        Assert.Equal(0, usb.rx(held(0), reply))
+        Assert.Equal(0, usb.close(held(0)))
         Assert.Equal("a line", reply)
     End Sub
 End Class
