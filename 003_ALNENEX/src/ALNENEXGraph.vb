@@ -210,9 +210,14 @@ Public Class ALNENEXGraph
     ''' <summary>
     ''' Rebuilds every font, brush, pen and StringFormat from the public fields. A changed colour or
     ''' size takes effect only after this call. The title fonts are fixed here, so a title font
-    ''' assigned earlier is replaced.
+    ''' assigned earlier is replaced. The ones it replaces are released first.
     ''' </summary>
     Public Sub applyChanges()
+        For Each old As IDisposable In New IDisposable() {mainTitleFont, mainTitleBrush, mainTitleFormat, subTitleFont, subTitleBrush, subTitleFormat, _
+                xTitleFont, xTitleBrush, xTitleFormat, yTitleFont, yTitleBrush, yTitleFormat, xAxisFontMajor, xAxisFontMinor, xAxisBrush, xAxisFormat, _
+                yAxisFontMajor, yAxisFontMinor, yAxisBrush, yAxisFormat, tickPen, gridPenMajor, gridPenMinor, gridPenSolid}
+            If old IsNot Nothing Then old.Dispose()
+        Next
         Me.BackColor = Color.Black
         mainTitleFont = New Font("Arial", 12)
         mainTitleBrush = New SolidBrush(mainTitleColor)
@@ -308,12 +313,13 @@ Public Class ALNENEXGraph
     End Sub
 
     ''' <summary>
-    ''' Only the x limits are stored on the graph. yMinRange and yMaxRange keep their values, and
-    ''' appendData later resets each line to them.
+    ''' The limits are stored on the graph too, since appendData resets each line to the graph's
+    ''' limits.
     ''' </summary>
     Public Sub setLimits(ByVal xmin As Single, ByVal xmax As Single, ByVal ymin As Single, ByVal ymax As Single)
         xRange = xmax - xmin
         Me.setXLimits(xmin, xmax)
+        Me.setYLimits(ymin, ymax)
         For Line As Integer = 0 To MAX_LINES - 1
             lines(Line).setLimits(xmin, xmax, ymin, ymax)
         Next
@@ -455,6 +461,9 @@ Public Class ALNENEXGraph
         Dim xFactor As Single
         Dim yFactor As Single
 
+        For Each old As GraphicsPath In {gridPathHorzMajor, gridPathHorzMinor, gridPathHorzSolid, gridPathVertMajor, gridPathVertMinor, gridPathVertSolid}
+            If old IsNot Nothing Then old.Dispose()
+        Next
         gridPathHorzMajor = New GraphicsPath()
         gridPathHorzMinor = New GraphicsPath()
         gridPathHorzSolid = New GraphicsPath()
@@ -490,6 +499,7 @@ Public Class ALNENEXGraph
                         Else
                             gridPathHorzMinor.AddPath(gridPath, False)
                         End If
+                        gridPath.Dispose()
                     End If
                 End If
                 i += 1
@@ -517,6 +527,7 @@ Public Class ALNENEXGraph
                         Else
                             gridPathVertMinor.AddPath(gridPath, False)
                         End If
+                        gridPath.Dispose()
                     End If
                 End If
                 i += 1
@@ -751,10 +762,11 @@ Public Class ALNENEXGraph
             Dim tsize As SizeF = New SizeF(yTitleRect.Height, 25)
             titleSize = e.Graphics.MeasureString(yTitle, yAxisFontMinor, tsize, yAxisFormat, yTitle.Length, 1)
             ' The rotation combines with DirectionVertical to draw the title bottom-to-top. The
-            ' transform stays in effect for the rest of this handler.
+            ' transform is reset after the title, so the axes below are drawn in place.
             e.Graphics.TranslateTransform(Me.yTitleRect.X + Me.yTitleRect.Width, Me.yTitleRect.Height + Me.topMargin + Me.bottomMargin + 3 * titleSize.Width / 2)
             e.Graphics.RotateTransform(180)
             e.Graphics.DrawString(yTitle, yTitleFont, yTitleBrush, yTitleRect, yTitleFormat)
+            e.Graphics.ResetTransform()
         End If
 
         ' draw axis after title so lines overwrite those portions of the title that intersect with lines of the axes

@@ -49,6 +49,8 @@ Partial Public Class ALNENEXGraphLine
     Public Sub setPen(ByVal color As Color, ByVal width As Integer)
         Me.color = color
         Me.width = width
+        If pen IsNot Nothing Then pen.Dispose()
+        If clipPen IsNot Nothing Then clipPen.Dispose()
         pen = New Pen(color, width)
         clipPen = New Pen(Color.Red, width)
         clipPen.DashStyle = DashStyle.Dot
@@ -180,6 +182,7 @@ Partial Public Class ALNENEXGraphLine
             ' scrolling has to shrink it first.
             data(numPoints) = point
             numPoints += 1
+            appended = True
         End If
         xZoomRange = xMaxRange - xMinRange
         ' Scrolling starts once the buffer is full or the new point passes the right edge of the X
@@ -240,6 +243,7 @@ Partial Public Class ALNENEXGraphLine
                     Catch ex As Exception
                         MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "Critical Error")
                     End Try
+                    g.Dispose()
                 End If
             End If
         Else

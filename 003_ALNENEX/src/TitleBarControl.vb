@@ -164,12 +164,12 @@ Public Class TitleBarControl
                 Dim rsz As SizeF = g.MeasureString(titleText, titleFontBold, 200)
                 title.Width = CInt(rsz.Width + 2)
                 title.Height = CInt(rsz.Height + 3)
-                Width = title.Width + buttonHeight
+                Width = title.Width + buttonHeight + 2
                 Height = title.Height + 2
 
                 title.Top = 0
                 ' The title is shifted right by buttonHeight + 2, leaving the bar strip visible on
-                ' the left.
+                ' the left, and the width above has room for that shift.
                 title.Left = buttonHeight + 2
             Else
                 ' Calculate height based on string height
@@ -188,6 +188,7 @@ Public Class TitleBarControl
                 Height = title.Height + buttonHeight + 2
 
             End If
+            g.Dispose()
         Else
             ' Without autoscale the title fills the control except a buttonHeight strip at the
             ' bottom.
@@ -251,13 +252,13 @@ Public Class TitleBarControl
         ' are drawn last on top.
         title_Paint(sender, e)
 
-        ' Now add the shadow sides.
+        ' Now add the shadow sides, in the control's own coordinates.
         If leftShadow Then
-            e.Graphics.DrawLine(Pens.Black, Left, CSng(Top + Height / 2), Left + shadowLength, Top + Height)
+            e.Graphics.DrawLine(Pens.Black, 0, CSng(Height / 2), shadowLength, Height)
         End If
 
         If rightShadow Then
-            e.Graphics.DrawLine(Pens.Black, Right, CSng(Top + Height / 2), Right - shadowLength, Top + Height)
+            e.Graphics.DrawLine(Pens.Black, Width, CSng(Height / 2), Width - shadowLength, Height)
         End If
     End Sub
 

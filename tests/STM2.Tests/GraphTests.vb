@@ -28,6 +28,26 @@ Public Class GraphTests
                    Assert.Equal(19.5F, g.xMaxRange)
                    Assert.Equal(1, line.numPoints)
                    Assert.Equal(New PointF(75, 100), line.view(0))
+
+                   ' Limits set together hold for the points that follow.
+                   g.setLimits(10, 20, -10, 10)
+                   pts(0) = New PointF(15, 5)
+                   g.appendData(1, pts)
+                   Assert.Equal(-10.0F, line.yMinRange)
+                   Assert.Equal(New PointF(150, 50), line.view(1))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApplyingChangesReleasesTheFontsAndPensItReplaces()
+        Ui.Run(Sub()
+                   Dim g As New ALNENEXGraph
+                   Dim font As Font = g.yAxisFontMajor
+                   Dim pen As Pen = g.gridPenMajor
+                   g.applyChanges()
+                   Assert.NotSame(font, g.yAxisFontMajor)
+                   Assert.Throws(Of ArgumentException)(Function() font.GetHeight())
+                   Assert.Throws(Of ArgumentException)(Function() pen.Width)
                End Sub)
     End Sub
 
@@ -36,6 +56,13 @@ Public Class GraphTests
         Public Sub ClickWith(button As MouseButtons)
             OnMouseClick(New MouseEventArgs(button, 1, 5, 5, 0))
         End Sub
+        Public Function Painted() As Bitmap
+            Dim image As New Bitmap(Width, Height)
+            Using g As Graphics = Graphics.FromImage(image)
+                OnPaint(New PaintEventArgs(g, ClientRectangle))
+            End Using
+            Return image
+        End Function
     End Class
 
     <Fact>
@@ -52,6 +79,12 @@ Public Class GraphTests
                    bar.ClickWith(MouseButtons.Right)
                    Assert.False(bar.Checked())
                    Assert.Equal(2, clicks)
+
+                   ' Away from its parent's corner, the left shadow is still drawn down its own left edge.
+                   bar.Location = New Point(50, 40)
+                   Using image As Bitmap = bar.Painted()
+                       Assert.Contains(Color.Black.ToArgb(), {image.GetPixel(0, bar.Height - 3).ToArgb(), image.GetPixel(1, bar.Height - 3).ToArgb()})
+                   End Using
                End Sub)
     End Sub
 End Class
