@@ -603,6 +603,7 @@ Partial Class GraphSet
         '
         'rateXAxisRes
         '
+        Me.rateXAxisRes.DecimalPlaces = 1
         Me.rateXAxisRes.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
         Me.rateXAxisRes.Location = New System.Drawing.Point(12, 30)
         Me.rateXAxisRes.Name = "rateXAxisRes"
@@ -819,6 +820,7 @@ Partial Class GraphSet
         '
         'thickXAxisRes
         '
+        Me.thickXAxisRes.DecimalPlaces = 1
         Me.thickXAxisRes.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
         Me.thickXAxisRes.Location = New System.Drawing.Point(12, 30)
         Me.thickXAxisRes.Name = "thickXAxisRes"
@@ -1035,6 +1037,7 @@ Partial Class GraphSet
         '
         'freqXAxisRes
         '
+        Me.freqXAxisRes.DecimalPlaces = 1
         Me.freqXAxisRes.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
         Me.freqXAxisRes.Location = New System.Drawing.Point(12, 30)
         Me.freqXAxisRes.Name = "freqXAxisRes"

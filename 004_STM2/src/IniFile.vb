@@ -43,7 +43,7 @@ Class iniFile
                         Dim index As Integer = line.IndexOf("=")
                         ' Is this a name=value item?
                         If index > 0 Then ' yes, add it to the current section
-                            curname = line.Substring(0, index)
+                            curname = line.Substring(0, index).Trim()
                             curvalue = line.Substring(index + 1)
                             sections(cursec).add(curname, curvalue)
                         Else
@@ -105,8 +105,8 @@ Class iniFile
         ' Get only the first words separated by spaces
         vals = FetchedString.Split(" ")
         ' Only the first character decides the result: 1, T, Y or O, in either case, give True,
-        ' and anything else gives False.
-        Select Case UCase(FetchedString(0))
+        ' and anything else, an empty text too, gives False.
+        Select Case UCase(Left(FetchedString, 1))
             Case "1", "T", "Y", "O"
                 result = True
             Case "0", "F", "N"
@@ -298,7 +298,7 @@ Public Class iniSection
 
         ' Produces the header line followed by one line per item, e.g. "[Axis]" then "x=5".
         retval = "[" + Me.name + "]" + vbNewLine
-        If Me.items.Length > 0 Then
+        If Not IsNothing(Me.items) Then
             For Each item As iniItem In Me.items
                 retval += item.toString()
             Next

@@ -66,8 +66,6 @@ Public Class SampleSettings
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     If .FileName <> "" Then
                         logFile = .FileName
-                        ' changeLogPath reads the logFile field, not its argument, so logFile must
-                        ' be assigned first.
                         If changeLogPath(logFile) = False Then
                             MsgBox("Log File Path not accessible. Please select existing path with read / write enabled" & vbCrLf & logFile)
                             ' With no current log file, View refuses to open anything.
@@ -110,26 +108,26 @@ Public Class SampleSettings
         Try
             ' Appending an empty string creates a missing file without changing an existing one;
             ' an unwritable path throws and returns False.
-            File.AppendAllText(logFile, "")
+            File.AppendAllText(path, "")
 
-            bAns = File.Exists(logFile)
+            bAns = File.Exists(path)
             If bAns = True Then
-                ' The name follows the stored gnLogType, not the option checked on this form.
-                Select Case gnLogType
+                ' The name follows the option checked on this form, as OK stores it.
+                Select Case If(_optLogType_0.Checked, 0, If(_optLogType_1.Checked, 1, 2))
                     Case 0
-                        currentLogFile = logFile
+                        currentLogFile = path
                     Case 2
                         ' "C:\data.log" with run 7 becomes "C:\data_7.log".
-                        If logFile.LastIndexOf(".") > 1 Then
+                        If path.LastIndexOf(".") > 1 Then
                             Dim sFile As String, sExt As String
-                            sFile = logFile.Substring(0, logFile.LastIndexOf("."))
-                            sExt = Mid(logFile, Len(sFile) + 1, Len(logFile))
+                            sFile = path.Substring(0, path.LastIndexOf("."))
+                            sExt = Mid(path, Len(sFile) + 1, Len(path))
                             currentLogFile = sFile & "_" & glRunNum & sExt
                         Else
-                            currentLogFile = logFile & "_" & glRunNum
+                            currentLogFile = path & "_" & glRunNum
                         End If
                     Case Else
-                        currentLogFile = logFile
+                        currentLogFile = path
                 End Select
             End If
         Catch ex As Exception

@@ -51,9 +51,10 @@ Friend Class cFilter
                 If mlArrayIndex >= mlArraySize Then
                     mlArrayIndex = mlArraySize
                     mbArrayFull = True
-                Else
-                    ' When growing, new slots take the old mean so the average does not jump. For
-                    ' example, size 2 holding 4 and 6 grows to 4 holding 4, 6, 5, 5.
+                ElseIf mbArrayFull Then
+                    ' When a full buffer grows, new slots take the old mean so the average does
+                    ' not jump. For example, size 2 holding 4 and 6 grows to 4 holding 4, 6, 5, 5.
+                    ' A buffer not yet full keeps its empty slots, which later pushes fill.
                     For i = lOldLength + 1 To mlArraySize
                         mdFilterArray(i) = dMean
                     Next

@@ -23,8 +23,9 @@ Public Class help_viewer
         End While
 
 
-        ' The local file is loaded only after the wait ran out.
-        If waitCount < 0 Then
+        ' The local file is loaded when the wait ran out or no page finished loading, as when
+        ' onlinefile is no web address.
+        If waitCount < 0 OrElse Not docComplete Then
             If System.IO.File.Exists(localfile) = False Then
                 MsgBox("help file NOT found at: " & localfile)
             Else

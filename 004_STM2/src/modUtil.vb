@@ -234,7 +234,7 @@ Module modUtil
                             If UCase(gsChanSN(lLoop)).Trim = UCase(gQPodV2.QPodSerialNums(lFound)).Trim Then
                                 bFound = True
                                 gbChanActive(lLoop) = True
-                                Exit Sub
+                                Exit For
                             End If
                         Next
                         If (Not bFound) Then
@@ -320,7 +320,7 @@ Module modUtil
             iLastChar = sFileName.LastIndexOf("\")
             If (iLastChar < 0) Then iLastChar = 0
             sPath = sFileName.Substring(0, iLastChar)
-            If (UCase(sPath) = UCase(My.Application.Info.DirectoryPath & "\")) Or (sPath = "") Then
+            If (UCase(sPath) = UCase(My.Application.Info.DirectoryPath)) Or (sPath = "") Then
                 ShowFileName = sPath
             ElseIf (Len(sFileName) > 30) Then
                 ShowFileName = Left(sFileName, 10) & "...\" & sPath

@@ -185,9 +185,8 @@ Partial Friend Class remain
                 freqGraph.yAxisTickResolution = .ReadIniSingle(sSection, "freqGraphYTickResolution", My.Settings.freqGraphYTickResolution)
                 ' Frequencies need more digits than rate or thickness, which use 2.
                 freqGraph.yAxisDigits = 5    'mod for freq
-                ' This adds to the current margin instead of setting it, so each call to IniRead
-                ' widens the frequency graph by another 5.
-                freqGraph.leftMargin += 5
+                ' Five more than the other graphs' margin, for the longer labels.
+                freqGraph.leftMargin = rateGraph.leftMargin + 5
                 freqGraph.xAxisTextMajorInterval = .ReadIniSingle(sSection, "xAxisTextMajorInterval", My.Settings.xAxisTextMajorInterval)
                 freqGraph.xAxisTextMinorInterval = .ReadIniSingle(sSection, "xAxisTextMinorInterval", My.Settings.xAxisTextMinorInterval)
                 freqGraph.lines(0).color = My.Settings.Line1Color

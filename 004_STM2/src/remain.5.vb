@@ -93,13 +93,13 @@ Partial Friend Class remain
         Dim rdg As Int16
 
 
-        Dim line As String = String.Format(ticktime, "0.00") & ", " 'string the current time
+        Dim line As String = Format(ticktime, "0.00") & ", " 'string the current time
 
         'Rates are expanded
         For rdg = CShort(0) To 7
             If gbRdgNew(rdg) Then
                 'output the channel data
-                line = line & String.Format(gdRdgs(rdg, CShort(enmQPodD.Rate)), "00.00") & ", " & String.Format(gdRdgs(rdg, CShort(enmQPodD.Thickness)), "00.000") & ", " & String.Format(gdRdgs(rdg, CShort(enmQPodD.Frequency)), "0.00") & ", "
+                line = line & Format(gdRdgs(rdg, CShort(enmQPodD.Rate)), "00.00") & ", " & Format(gdRdgs(rdg, CShort(enmQPodD.Thickness)), "00.000") & ", " & Format(gdRdgs(rdg, CShort(enmQPodD.Frequency)), "0.00") & ", "
             End If
         Next rdg
 
@@ -147,7 +147,9 @@ Partial Friend Class remain
         For ch = 0 To LAST_CHAN
             gbRdgNew(ch) = False
             If gbChanActive(ch) Then
-                ' 0 is a reading; 8 (crystal failed) is one too, with -1 for the frequency.
+                ' 0 is a reading; 8 (crystal failed) is one too, with -1 for the frequency. The
+                ' array is cleared for each channel, so no values of another channel are taken.
+                Array.Clear(aRdg, 0, aRdg.Length)
                 rc = gQPodV2.GetReading(gsChanSN(ch), aRdg)
                 If rc = 0 Or rc = 8 Then
                     gbRdgNew(ch) = True
@@ -555,6 +557,7 @@ Partial Friend Class remain
             AddHandler cbxQpod.DropDownClosed, AddressOf qpodCombo_DropDownClose
             AddHandler cbxQpod.TextChanged, AddressOf qpodCombo_TextChanged
             AddHandler cbxQpod.Leave, AddressOf qpodCombo_Leave
+            AddHandler cbxQpod.Enter, AddressOf QPodEditEntry
             qpodsRows(ind, QPODS_TABLE_SN) = cbxQpod
             ToolTips.SetToolTip(cbxQpod, "STM2 serial number assigned to channel. Strike through indicates not connected.")
 
@@ -718,10 +721,10 @@ Partial Friend Class remain
         cbxQpod.Text = cbxQpod.Text.ToUpper
         ind = Integer.Parse(cbxQpod.Name.Substring(2))
         If qpodAssigned(cbxQpod.Text, ind) Then
-            ' A serial number may be enabled on one channel only. On a clash the stored value is
-            ' put back into the box.
+            ' A serial number may be enabled on one channel only. On a clash the value the box held
+            ' when entered is put back, and TextChanged stores it again.
             MsgBox(cbxQpod.Text + " is Enabled on another channel")
-            cbxQpod.Text = gsChanSN(ind)
+            cbxQpod.Text = msEditValue
         Else
             If gsChanSN(ind) <> cbxQpod.Text Then
                 gsChanSN(ind) = cbxQpod.Text
@@ -811,7 +814,7 @@ Partial Friend Class remain
     End Sub
 
     Private Sub QPodEditEntry(ByVal sender As Object, ByVal e As EventArgs)
-        msEditValue = CType(sender, TextBox).Text
+        msEditValue = CType(sender, Control).Text
     End Sub
 
     ''' <summary>

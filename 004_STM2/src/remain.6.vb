@@ -18,12 +18,12 @@ Partial Friend Class remain
         Try
             ' Appending an empty string creates the file if it is missing and leaves existing
             ' content alone, so success shows the path can be written.
-            System.IO.File.AppendAllText(gsLogFile, "")
-            f = System.IO.File.Exists(gsLogFile)
+            System.IO.File.AppendAllText(path, "")
+            f = System.IO.File.Exists(path)
             If f = True Then
                 Select Case gnLogType
                     Case LogType.NOAPPEND
-                        gsCurrentLogFile = gsLogFile
+                        gsCurrentLogFile = path
                         ' NOAPPEND deletes the existing file so the run starts a new log under the
                         ' same name.
                         System.IO.File.Delete(gsCurrentLogFile)
@@ -31,16 +31,16 @@ Partial Friend Class remain
                         ' The run number goes before the extension, e.g. "C:\logs\run.txt" with
                         ' glRunNum 3 gives "C:\logs\run_3.txt". A path with no dot gets "_3" on
                         ' the end.
-                        If gsLogFile.LastIndexOf(".") > 1 Then
-                            Dim name As String = gsLogFile.Substring(0, gsLogFile.LastIndexOf("."))
+                        If path.LastIndexOf(".") > 1 Then
+                            Dim name As String = path.Substring(0, path.LastIndexOf("."))
                             ' Mid is 1-based, so ext starts at the dot and keeps it.
-                            Dim ext As String = Mid(gsLogFile, Len(name) + 1, Len(gsLogFile))
+                            Dim ext As String = Mid(path, Len(name) + 1, Len(path))
                             gsCurrentLogFile = name & "_" & CStr(glRunNum) & ext
                         Else
-                            gsCurrentLogFile = gsLogFile & "_" & CStr(glRunNum)
+                            gsCurrentLogFile = path & "_" & CStr(glRunNum)
                         End If
                     Case Else
-                        gsCurrentLogFile = gsLogFile
+                        gsCurrentLogFile = path
                 End Select
             End If
         Catch ex As Exception
@@ -252,12 +252,12 @@ Partial Friend Class remain
     End Function
 
     ''' <summary>
-    ''' Searches table rows 0 to 6 and returns -1 when none matches.
+    ''' Searches table rows 0 to 7 and returns -1 when none matches.
     ''' </summary>
     Public Function qpodIndexOf(Name As String) As Integer
         Dim i As Integer = 0
         Dim t As TextBox
-        While (i < 7)
+        While (i < 8)
             t = qpodsRows(i, remain.QPODS_TABLE_NAME)
             If t.Text = Name Then
                 qpodIndexOf = i
@@ -270,9 +270,12 @@ Partial Friend Class remain
 
     ''' <summary>
     ''' Only the name column and the three numeric columns get these handlers: Enter saves the old
-    ''' text, LostFocus checks and applies the edit.
+    ''' text, LostFocus checks and applies the edit. The grid reuses its editor, so the handlers of
+    ''' an earlier edit are taken off first.
     ''' </summary>
     Private Sub gridView_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles gridView.EditingControlShowing
+        RemoveHandler e.Control.Enter, AddressOf ParamEditEntry
+        RemoveHandler e.Control.LostFocus, AddressOf ParamEditHandler
         If gridView.CurrentCell.ColumnIndex = gridView.Columns("qpname").Index Then
             tbs = CType(e.Control, TextBox)
             AddHandler tbs.Enter, AddressOf ParamEditEntry
@@ -323,11 +326,12 @@ Partial Friend Class remain
                 Case gridView.Columns("qpname").Index
                     If 0 <= rowIndex And rowIndex < 8 Then
                         gsChanName(rowIndex) = Trim(Value)
-                        ' A blank name is refused: the old name comes back and setTo puts focus
-                        ' back on the editor.
+                        ' A blank name is refused: the old name comes back, in the editor too, and
+                        ' setTo puts focus back on the editor.
                         If gsChanName(rowIndex) = "" Then
                             MsgBox("Name can't be blank.")
                             gsChanName(rowIndex) = msEditValue
+                            Value = msEditValue
                             setTo = True
                         Else
                             ' From here on tb is the table text box for this row, so the text,

@@ -77,7 +77,33 @@ Public Class CommandTests
                    Assert.True(settings.Visible)
                    Assert.Empty(Ui.Notices)
                    Assert.Equal(main.freqGraph.yMaxRange, settings.freqYMax.Value)
+                   ' The X step moves in tenths, and shows them.
+                   Dim xStep As NumericUpDown = settings.freqXAxisRes
+                   xStep.UpButton()
+                   Assert.Equal(xStep.Value, CDec(xStep.Text))
                    settings.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SampleSettingsTakesTheLogFileChosenForTheLogTypeChecked()
+        Ui.Run(Sub()
+                   Dim main As remain = Ui.Main()
+                   Dim chosen As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-chosen.log")
+                   Dim perRun As String = IO.Path.Combine(IO.Path.GetTempPath(), "stm2-chosen_" & glRunNum & ".log")
+                   IO.File.Delete(chosen)
+                   main.SampleSettingsToolStripMenuItem.PerformClick()
+                   Dim settings As SampleSettings = STM2.My.MyProject.Forms.SampleSettings
+                   settings._optLogType_2.Checked = True
+                   ' Select opens the file dialog on the chosen file, and it is accepted there.
+                   Dim dialog As SaveFileDialog = GetType(SampleSettings).GetField("saveDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(settings)
+                   dialog.FileName = chosen
+                   settings.btnSelect.PerformClick()
+                   Assert.EndsWith(IO.Path.GetFileName(perRun), settings.txtFileName.Text)
+                   settings.btnOK.PerformClick()
+                   Assert.Equal(LogType.NEWFILE, gnLogType)
+                   Assert.Equal(chosen, gsLogFile)
+                   Assert.Equal(perRun, gsCurrentLogFile)
                End Sub)
     End Sub
 

@@ -31,6 +31,8 @@ Public Class ProgramTests
                    main.IniWrite(full)
                    Assert.Empty(Ui.Notices)
                    Assert.Equal(text, IO.File.ReadAllText(full))
+                   ' A yes/no key that is missing, with an empty default, reads as no.
+                   Assert.False(New iniFile(cfg).ReadIniBool("Graph", "No Such Key", ""))
                End Sub)
     End Sub
 
@@ -69,20 +71,45 @@ Public Class ProgramTests
     Public Sub ChannelNameEditedInTheTableReachesTheGridAndBlankIsRefused()
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
-                   CType(main.qpodsRows(3, remain.QPODS_TABLE_SHOW), CheckBox).Checked = True
-                   Dim name As TextBox = main.qpodsRows(3, remain.QPODS_TABLE_NAME)
+                   CType(main.qpodsRows(7, remain.QPODS_TABLE_SHOW), CheckBox).Checked = True
+                   Dim name As TextBox = main.qpodsRows(7, remain.QPODS_TABLE_NAME)
                    Ui.Raise(name, "OnEnter")
                    name.Text = "Copper"
                    Ui.Raise(name, "OnLeave")
-                   Assert.Equal("Copper", gsChanName(3))
+                   Assert.Equal("Copper", gsChanName(7))
                    Assert.Equal("Copper", main.gridView.Rows(0).Cells("qpname").Value)
+                   Assert.Equal(7, main.qpodIndexOf("Copper"))
 
                    Ui.Raise(name, "OnEnter")
                    name.Text = " "
                    Ui.Raise(name, "OnLeave")
                    Assert.Contains("Name can't be blank.", Ui.Notices)
                    Assert.Equal("Copper", name.Text)
-                   Assert.Equal("Copper", gsChanName(3))
+                   Assert.Equal("Copper", gsChanName(7))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SerialNumberTypedForAChannelIsKeptAndOneInUseOnAnotherIsRefused()
+        Ui.Run(Sub()
+                   Dim main As remain = Ui.Main()
+                   Dim first As ComboBox = main.qpodsRows(1, remain.QPODS_TABLE_SN)
+                   Dim second As ComboBox = main.qpodsRows(2, remain.QPODS_TABLE_SN)
+                   ' Typed, as a user types: no list entry stays selected.
+                   Ui.Raise(first, "OnEnter")
+                   first.SelectedIndex = -1
+                   first.Text = "ab12"
+                   Ui.Raise(first, "OnLeave")
+                   Assert.Equal("AB12", gsChanSN(1))
+
+                   Ui.Raise(second, "OnEnter")
+                   second.SelectedIndex = -1
+                   second.Text = "AB12"
+                   Ui.Raise(second, "OnLeave")
+                   Assert.Equal({"AB12 is Enabled on another channel"}, Ui.Notices)
+                   Assert.Equal("", gsChanSN(2))
+                   Assert.Equal("", second.Text)
+                   Assert.Equal("AB12", gsChanSN(1))
                End Sub)
     End Sub
 

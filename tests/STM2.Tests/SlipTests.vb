@@ -10,6 +10,13 @@ Public Class SlipTests
         filter.Push(6)
         filter.Size = 4
         Assert.Equal(5.0, filter.Average)
+        ' Grown before it is full, it keeps the average of what was pushed.
+        filter = New cFilter
+        filter.Size = 4
+        filter.Push(2)
+        filter.Push(4)
+        filter.Size = 6
+        Assert.Equal(3.0, filter.Average)
     End Sub
 
     <Fact>
@@ -27,6 +34,17 @@ Public Class SlipTests
                    Assert.Equal("Silver", gsChanName(1))
                    Assert.Equal("Sensor 1", gsChanName(0))
                    Assert.Equal("Silver", CType(main.qpodsRows(1, remain.QPODS_TABLE_NAME), TextBox).Text)
+
+                   ' Edited again, a blank name is refused and the editor shows the name again.
+                   main.gridView.BeginEdit(True)
+                   editor = main.gridView.EditingControl
+                   Ui.Raise(editor, "OnEnter")
+                   editor.Text = " "
+                   main.txtRun.Focus()
+                   Assert.Contains("Name can't be blank.", Ui.Notices)
+                   Assert.Equal("Silver", editor.Text)
+                   main.gridView.EndEdit()
+                   Assert.Equal("Silver", gsChanName(1))
                End Sub)
     End Sub
 
