@@ -114,7 +114,7 @@ Public Class STM2
 #Region "Private Method Definitions"
     Public Sub CloseQpods()
         ' Closes all currently opened ports. Called when a new FindSTM2 is issued.
-        For nort As Short = 1 To 32
+        For nort As Short = 1 To MAX_QPODS
             If (Qpods(nort).Opened) Then
                 Qpods(nort).Smdp.Close()
                 Qpods(nort).Opened = False
@@ -127,31 +127,31 @@ Public Class STM2
         Dim success As Boolean = True
         Try
             ' The slot index is the COM port number, so port must be 1 to MAX_QPODS.
-            Qpods(port).Smdp.DoTransaction(64, CType(7, SMDP_CMD), sCommand, response, False)
+            Qpods(port).Smdp.DoTransaction(64, SMDP_CMD.CMD8_product_specific, sCommand, response, False)
             ' mlCommStatus holds the result of the latest exchange with any unit, so it must be
             ' read right after the call it belongs to.
-            mlCommStatus = 0
+            mlCommStatus = QPOD_ERROR.QPOD_SUCCESS
         Catch ex As COMException
             success = False
             ' A message not listed below is a communication error.
             mlCommStatus = QPOD_ERROR.QPOD_COMMERR
             If ex.Message = "Timeout waiting for slave to respond." Then
-                mlCommStatus = 2
+                mlCommStatus = QPOD_ERROR.QPOD_TIMEOUT
             End If
             If ex.Message = "Instrument reply with error code 2/F/G: Illegal CMD field." Then
-                mlCommStatus = 6
+                mlCommStatus = QPOD_ERROR.QPOD_BADCMD
             End If
             If ex.Message = "Instrument reply with error code 3/J/K: Syntax error." Then
-                mlCommStatus = 6
+                mlCommStatus = QPOD_ERROR.QPOD_BADCMD
             End If
             If ex.Message = "Instrument reply with error code 4/H/I: Range error." Then
-                mlCommStatus = 5
+                mlCommStatus = QPOD_ERROR.QPOD_BADPARAM
             End If
             If ex.Message = "Instrument reply with error code 5/L/M/N/O: Command Inhibited." Then
-                mlCommStatus = 6
+                mlCommStatus = QPOD_ERROR.QPOD_BADCMD
             End If
             If ex.Message = "Instrument reply with error code 6/R/S: Command is obsolete." Then
-                mlCommStatus = 6
+                mlCommStatus = QPOD_ERROR.QPOD_BADCMD
             End If
         End Try
         Return success
@@ -162,7 +162,7 @@ Public Class STM2
         Dim nort As Integer
 
         ' An empty or unknown serial number gives False and QPOD_BADSERNUM without any exchange.
-        If SN <> "" Then ' could not make assumption not to check or called from CommStm2(SN,"") from Zero(SN) must check
+        If SN <> "" Then
             nort = indexOf(SN)
             If (nort) Then
                 ret = CommStm2(Qpods(nort).Port, sCommand, response)
@@ -193,7 +193,6 @@ Public Class STM2
     Public Function FindSTM2(ByRef SNArray() As String) As Integer
         'Finds all STM2's on USB and returns in both numSTM2s and array of SN strings if passed
         Dim snBuf As String = ""
-        Dim istat As Integer
         Dim n As Short
         Dim response As String = ""
         Dim nort As Integer
@@ -227,15 +226,15 @@ Public Class STM2
                                 Next
                             End If
                             ' A period of 1/4 s is one count.
-                            istat = Samples(snBuf, CInt(Qpods(nort).Period * 4))
-                            Dim y As String = ""
-                            If (CommStm2(nort, "a", y)) Then
-                                If (y = "@") Then
-                                ElseIf (y = "A") Then
-                                    CommStm2(nort, "L", y)
-                                ElseIf (y = "D") Then
-                                ElseIf (y = "E") Then
-                                    CommStm2(nort, "L", y)
+                            Samples(snBuf, CInt(Qpods(nort).Period * 4))
+                            Dim reply As String = ""
+                            If (CommStm2(nort, "a", reply)) Then
+                                If (reply = "@") Then
+                                ElseIf (reply = "A") Then
+                                    CommStm2(nort, "L", reply)
+                                ElseIf (reply = "D") Then
+                                ElseIf (reply = "E") Then
+                                    CommStm2(nort, "L", reply)
                                 End If
                             End If
                         Else
@@ -275,8 +274,8 @@ Public Class STM2
 
     Private Function indexOf(ByVal SN As String) As Integer
         'assume always open; indexOf() should be called after findSTM2() so this is called for each command to a known STM2-SN
-        Static psn As String
-        Static kount As Integer
+        Static lastSN As String
+        Static lastSlot As Integer
 
         ' The caller's serial number is upper-cased and trimmed, but the stored SerNum is compared
         ' as the unit sent it, so a match needs the unit to report it in that form.
@@ -284,29 +283,27 @@ Public Class STM2
         ' A repeat of the previous serial number returns the cached slot while that slot still holds
         ' it. A new one, or one that a later FindSTM2 moved or dropped, clears the cache first and
         ' rescans, so a miss returns 0.
-        If (psn <> SN) OrElse (Qpods(kount).SerNum <> SN) Then
-            kount = 0
-            psn = Nothing
+        If (lastSN <> SN) OrElse (Qpods(lastSlot).SerNum <> SN) Then
+            lastSlot = 0
+            lastSN = Nothing
 
             For n As Short = 1 To MAX_QPODS
                 ' Every SerNum must be a string here, not Nothing. FindSTM2 sets each unopened
                 ' slot to "" for this reason, so it must run before any lookup.
                 If (Qpods(n).SerNum.Equals(SN)) Then
-                    psn = Qpods(n).SerNum
-                    kount = n
+                    lastSN = Qpods(n).SerNum
+                    lastSlot = n
                     Exit For
                 End If
             Next
         End If
 
-        Return kount
+        Return lastSlot
     End Function
 
     Public Function Revision(ByVal SN As String, ByRef Rev As String) As Integer ' Command key "@"
         Dim rtnStr As String = ""
-        Dim comStat As Boolean
-        comStat = CommStm2(SN, "@", rtnStr)
-        If comStat Then
+        If CommStm2(SN, "@", rtnStr) Then
             Rev = rtnStr
         End If
         Revision = mlCommStatus
@@ -320,7 +317,7 @@ Public Class STM2
         Dim aRdg(3) As Double
         ' The status code is dropped. After a failure the array still holds zeros in every slot
         ' GetReading did not write.
-        Dim rtnCode As Short = CShort(GetReading(SN, aRdg))
+        GetReading(SN, aRdg)
         Return aRdg
     End Function
 
@@ -328,32 +325,31 @@ Public Class STM2
         ' Faster and more convenient interface than using iQPOD readings, then setting thickness 
         ' and frequency separately and then geting the life
         ' Command keys "S", "T", "U", "V"
-        Static rdgStatus As Integer
         Dim bSuccess As Boolean = True
         Dim returncode As Integer = 0
         Dim failStatus As Integer
         Dim nort As Short
-        Dim response1 As String = ""
-        Dim response0 As String = ""
-        Dim response2 As String = ""
-        Dim response3 As String = ""
+        Dim thkResponse As String = ""
+        Dim rateResponse As String = ""
+        Dim freqResponse As String = ""
+        Dim lifeResponse As String = ""
 
         ' Rate, thickness, frequency and life are four separate exchanges, and all must succeed
         ' before any value is stored. A failure returns the status of the last failed exchange,
         ' since a later exchange that succeeds clears mlCommStatus.
-        If Not (CommStm2(SN, "S", response1)) Then
+        If Not (CommStm2(SN, "S", thkResponse)) Then
             bSuccess = False
             failStatus = mlCommStatus
         End If
-        If Not (CommStm2(SN, "T", response0)) Then
+        If Not (CommStm2(SN, "T", rateResponse)) Then
             bSuccess = False
             failStatus = mlCommStatus
         End If
-        If Not (CommStm2(SN, "U", response2)) Then
+        If Not (CommStm2(SN, "U", freqResponse)) Then
             bSuccess = False
             failStatus = mlCommStatus
         End If
-        If Not (CommStm2(SN, "V", response3)) Then
+        If Not (CommStm2(SN, "V", lifeResponse)) Then
             bSuccess = False
             failStatus = mlCommStatus
         End If
@@ -365,20 +361,16 @@ Public Class STM2
                     ' Val parses with '.' as the decimal point in any culture and gives 0 for text
                     ' with no leading number. Since 0 is below any FreqMin that InitFreq accepts,
                     ' it is reported as QPOD_XTALFAIL.
-                    .LastFreq = Val(response2)
+                    .LastFreq = Val(freqResponse)
                     RdgArray(RDG_FREQ) = .LastFreq
-                    'sampleError
                     If (.LastFreq > .FreqMax) Or (.LastFreq < .FreqMin) Then
                         RdgArray(RDG_FREQ) = -1.0
                         returncode = QPOD_ERROR.QPOD_XTALFAIL
-                        rdgStatus = 0
                     Else
-                        rdgStatus = 1
-                        RdgArray(RDG_LIFE) = Val(response3)
-                        ' "S" fills the thickness slot and "T" the rate slot. The response names
-                        ' follow the array index, not the command order.
-                        RdgArray(RDG_THK) = Val(response1)
-                        RdgArray(RDG_RATE) = Val(response0)
+                        RdgArray(RDG_LIFE) = Val(lifeResponse)
+                        ' "S" fills the thickness slot and "T" the rate slot.
+                        RdgArray(RDG_THK) = Val(thkResponse)
+                        RdgArray(RDG_RATE) = Val(rateResponse)
 
                     End If
                 End With
@@ -583,14 +575,14 @@ Public Class STM2
                 ' Only success and QPOD_XTALFAIL raise QpodReading, and for XTALFAIL the frequency
                 ' slot is -1.
                 Select Case rtnCode
-                    Case 0
+                    Case QPOD_ERROR.QPOD_SUCCESS
                         RaiseEvent QpodReading(Qpods(actindex).SerNum, aRdg)
-                    Case 1
+                    Case QPOD_ERROR.QPOD_BUSY
                         'Nothing
-                    Case 3
-                    ' Case 3 above has an empty body. VB Case blocks do not fall through, so
+                    Case QPOD_ERROR.QPOD_NOREADING
+                    ' The QPOD_NOREADING case above has an empty body. VB Case blocks do not fall through, so
                     ' QPOD_NOREADING raises nothing.
-                    Case 8
+                    Case QPOD_ERROR.QPOD_XTALFAIL
                         RaiseEvent QpodReading(Qpods(actindex).SerNum, aRdg)
                     Case Else
                         'Nothing but error
@@ -622,12 +614,12 @@ Public Class STM2
                 .FreqInit = 6000000
                 .FreqMax = 6100000
                 .Smdp.ComPortNo = CType(n, Byte)
-                .Smdp.Baud = CLng(115200)
+                .Smdp.Baud = 115200
                 .Smdp.Protocol = PROTOCOL_SEL.PROT0_SMDP
             End With
         Next
 
-        smdp.Baud = CLng(115200)
+        smdp.Baud = 115200
         smdp.Protocol = PROTOCOL_SEL.PROT0_SMDP
 
         QpodTimer = New System.Windows.Forms.Timer

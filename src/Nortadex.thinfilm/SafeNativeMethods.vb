@@ -64,7 +64,7 @@ Public Class SafeNativeMethods
     'Interface to Silicon Labs CP2101 API
     ' Handles and the overlapped pointer are pointer-sized here. The Integer handles of the
     ' wrappers below convert to and from IntPtr; a Windows handle keeps its value in 32 bits.
-    Private Declare Function SI64_GetNumDevices Lib "SiUSBXp64.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
+    Private Declare Function SI64_GetNumDevices Lib "SiUSBXp64.dll" Alias "SI_GetNumDevices" (ByRef lpdwNumDevices As Integer) As Short
     Private Declare Function SI64_GetProductString Lib "SiUSBXp64.dll" Alias "SI_GetProductString" (ByVal dwDeviceNum As Integer, ByRef lpvDeviceString As Byte, ByVal dwFlags As Integer) As Short
     Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As IntPtr, ByRef lpPartNum As Byte) As Short
     Private Declare Function SI64_SetTimeouts Lib "SiUSBXp64.dll" Alias "SI_SetTimeouts" (ByVal dwReadTimeout As Integer, ByVal dwWriteTimeout As Integer) As Short
@@ -74,11 +74,11 @@ Public Class SafeNativeMethods
     Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As IntPtr, ByVal dwBaudRate As Integer) As Short
     Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As IntPtr, ByVal wLineControl As Short) As Short
     Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As IntPtr, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
-    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As IntPtr, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI64_GetModemStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As IntPtr, ByRef lpModemStatus As Byte) As Short
     Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As IntPtr, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As IntPtr) As Short
     Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As IntPtr, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As IntPtr) As Short
     Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As IntPtr, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
-    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As IntPtr, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As IntPtr, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
 
 #End Region
 
@@ -86,7 +86,7 @@ Public Class SafeNativeMethods
 #Region "32-Bit Implementation"
 
     'Interface to Silicon Labs CP2101 API
-    Private Declare Function SI32_GetNumDevices Lib "SiUSBXp32.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
+    Private Declare Function SI32_GetNumDevices Lib "SiUSBXp32.dll" Alias "SI_GetNumDevices" (ByRef lpdwNumDevices As Integer) As Short
     Private Declare Function SI32_GetProductString Lib "SiUSBXp32.dll" Alias "SI_GetProductString" (ByVal dwDeviceNum As Integer, ByRef lpvDeviceString As Byte, ByVal dwFlags As Integer) As Short
     Private Declare Function SI32_GetPartNumber Lib "SiUSBXp32.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
     Private Declare Function SI32_SetTimeouts Lib "SiUSBXp32.dll" Alias "SI_SetTimeouts" (ByVal dwReadTimeout As Integer, ByVal dwWriteTimeout As Integer) As Short
@@ -96,24 +96,24 @@ Public Class SafeNativeMethods
     Private Declare Function SI32_SetBaudRate Lib "SiUSBXp32.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
     Private Declare Function SI32_SetLineControl Lib "SiUSBXp32.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
     Private Declare Function SI32_SetFlowControl Lib "SiUSBXp32.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
-    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI32_GetModemStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemStatus As Byte) As Short
     Private Declare Function SI32_Read Lib "SiUSBXp32.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
     Public Declare Function SI32_Write Lib "SiUSBXp32.dll" Alias "SI_Write" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
     Private Declare Function SI32_FlushBuffers Lib "SiUSBXp32.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
-    Private Declare Function SI32_CheckRXQueue Lib "SiUSBXp32.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI32_CheckRXQueue Lib "SiUSBXp32.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
 
 #End Region
 
 #Region "Platform Detection"
 
-    Public Function SI_GetNumDevices(ByRef lpwdNumDevices As Integer) As Short
+    Public Function SI_GetNumDevices(ByRef lpdwNumDevices As Integer) As Short
         ' Is64BitProcess reflects the process, not the OS, so a 32-bit process on 64-bit
         ' Windows uses SiUSBXp32.dll. A declared DLL is loaded at the first call into it, so
         ' only the DLL for the current bitness has to load.
         If System.Environment.Is64BitProcess Then
-            Return SI64_GetNumDevices(lpwdNumDevices)
+            Return SI64_GetNumDevices(lpdwNumDevices)
         Else
-            Return SI32_GetNumDevices(lpwdNumDevices)
+            Return SI32_GetNumDevices(lpdwNumDevices)
         End If
     End Function
 
@@ -189,11 +189,11 @@ Public Class SafeNativeMethods
         End If
     End Function
 
-    Public Function SI_GetModemmlStatus(ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Public Function SI_GetModemStatus(ByVal cyHandle As Integer, ByRef lpModemStatus As Byte) As Short
         If System.Environment.Is64BitProcess Then
-            Return SI64_GetModemmlStatus(cyHandle, lpModemmlStatus)
+            Return SI64_GetModemStatus(cyHandle, lpModemStatus)
         Else
-            Return SI32_GetModemmlStatus(cyHandle, lpModemmlStatus)
+            Return SI32_GetModemStatus(cyHandle, lpModemStatus)
         End If
     End Function
 
@@ -221,11 +221,11 @@ Public Class SafeNativeMethods
         End If
     End Function
 
-    Public Function SI_CheckRXQueue(ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Public Function SI_CheckRXQueue(ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
         If System.Environment.Is64BitProcess Then
-            Return SI64_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueuemlStatus)
+            Return SI64_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueueStatus)
         Else
-            Return SI32_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueuemlStatus)
+            Return SI32_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueueStatus)
         End If
     End Function
 
@@ -239,9 +239,6 @@ Public Class SafeNativeMethods
             ' count.
             mlStatus = SI_GetNumDevices(i)
 
-            If i > 0 Then
-                Dim imDone(i - 1) As Object
-            End If
             NumDevices = i
         End Get
     End Property
@@ -278,9 +275,6 @@ Public Class SafeNativeMethods
     End Function
 
     Public Function close(ByRef USBHandle As Integer) As Integer
-        Dim ilast As Integer
-
-        ilast = USBHandle
         ' The status returned is that of SI_Close itself. USBHandle is not altered here.
         close = SI_Close(USBHandle)
 
@@ -289,7 +283,7 @@ Public Class SafeNativeMethods
     Public Function rx(ByVal USBHandle As Integer, ByRef sString As String) As Integer
         Dim received, dwNumBytesToRead As Integer
         Dim i As Short
-        Dim RetPtr As Integer
+        Dim iOverlapped As Integer
         Dim byMsg(IOBufSize) As Byte
         Dim ret As String = ""
 
@@ -299,7 +293,7 @@ Public Class SafeNativeMethods
         dwNumBytesToRead = IOBufSize - 4
         ' Passing byMsg(0) ByRef hands the driver the address of the array start, and it
         ' writes from there. dwNumBytesToRead must therefore never exceed the array length.
-        mlStatus = SI_Read(USBHandle, byMsg(0), dwNumBytesToRead, received, RetPtr)
+        mlStatus = SI_Read(USBHandle, byMsg(0), dwNumBytesToRead, received, iOverlapped)
         ' This scans the whole buffer, not just the received count. byMsg is freshly zeroed on
         ' each call, so the unwritten tail is skipped, and any zero byte inside the data is
         ' dropped as well. Chr maps each byte through the system ANSI code page.
@@ -312,28 +306,28 @@ Public Class SafeNativeMethods
     End Function
 
     Public Function rxByte(ByVal USBHandle As Integer, ByRef ByData() As Byte) As Integer
-        Dim iReturn, dwNumBytesToRead, received As Integer
+        Dim iOverlapped, dwNumBytesToRead, received As Integer
         Dim i As Short
         Dim ByRead(IOBufSize) As Byte
 
-        On Error GoTo L0
+        On Error GoTo Finished
 
         dwNumBytesToRead = IOBufSize - 4
 
-        mlStatus = SI_Read(USBHandle, ByRead(0), dwNumBytesToRead, received, iReturn)
+        mlStatus = SI_Read(USBHandle, ByRead(0), dwNumBytesToRead, received, iOverlapped)
 
         ' ByData must hold at least received elements. If it is shorter or Nothing, the error
-        ' jumps to L0, the copy stops part way and the read status is still returned.
+        ' jumps to Finished, the copy stops part way and the read status is still returned.
         For i = 0 To received - 1
             ByData(i) = ByRead(i)
         Next
 
-L0:
+Finished:
         rxByte = mlStatus
     End Function
 
     Public Function tx(ByVal USBHandle As Integer, ByVal sString As String) As Integer
-        Dim iReturn, dwNumWritten, dwNumBytesToWrite As Integer
+        Dim iOverlapped, dwNumWritten, dwNumBytesToWrite As Integer
         Dim i As Short
         Dim s As String
         Dim byMsg(IOBufSize) As Byte
@@ -345,7 +339,7 @@ L0:
         ' both the transmit and receive flags. Anything still queued is dropped before each
         ' write.
         mlStatus = SI_FlushBuffers(USBHandle, 1, 1)
-        If mlStatus = 0 Then
+        If mlStatus = SI_SUCCESS Then
 
             ' Len of an empty or Nothing string is 0, so nothing is written and the flush
             ' status is returned.
@@ -355,7 +349,7 @@ L0:
                 For i = 1 To Len(s)
                     byMsg(i - 1) = Asc(Mid(s, i, 1))
                 Next i
-                mlStatus = SI_Write(USBHandle, byMsg(0), dwNumBytesToWrite, dwNumWritten, iReturn)
+                mlStatus = SI_Write(USBHandle, byMsg(0), dwNumBytesToWrite, dwNumWritten, iOverlapped)
             End If
 
         Else
@@ -383,7 +377,7 @@ L0:
         ' SI_INVALID_REQUEST_LENGTH. Unlike tx, this method never updates mlStatus.
         Try
             iReturn = SI_FlushBuffers(USBHandle, 1, 1)
-            If iReturn = 0 Then
+            If iReturn = SI_SUCCESS Then
                 ' byByte may hold at most IOBufSize + 1 = 257 bytes to fit byMsg.
                 If dwNumBytesToWrite > 0 Then
                     For i = 0 To dwNumBytesToWrite - 1
@@ -392,9 +386,8 @@ L0:
                     iReturn = SI_Write(USBHandle, byMsg(0), dwNumBytesToWrite, dwNumWritten, iOverlapped)
                 End If
             Else
-                ' 255 equals SI_DEVICE_NOT_FOUND, the same code tx returns when the flush
-                ' fails.
-                iReturn = 255
+                ' The same code tx returns when the flush fails.
+                iReturn = SI_DEVICE_NOT_FOUND
             End If
         Catch ex As Exception
             iReturn = SI_INVALID_REQUEST_LENGTH
@@ -404,19 +397,18 @@ L0:
     End Function
 
     Private Function Array2String(ByRef byArray() As Byte) As String
-        Dim vas As New System.Text.UTF8Encoding
-        'added code to stop string at 0 
-        Dim arlen As Integer = 0
+        Dim utf8 As New System.Text.UTF8Encoding
+        Dim length As Integer = 0
 
         ' The string ends at the first zero byte, or at the array end if there is none. A
         ' buffer that starts with zero yields an empty string.
-        While arlen < byArray.Length AndAlso byArray(arlen) <> 0
-            arlen = arlen + 1
+        While length < byArray.Length AndAlso byArray(length) <> 0
+            length = length + 1
         End While
 
         ' Bytes are decoded as UTF-8 here, while rx uses Chr. The two agree for ASCII but can
         ' differ for bytes above 127.
-        Return New String(vas.GetChars(byArray, 0, arlen))
+        Return New String(utf8.GetChars(byArray, 0, length))
     End Function
 
 

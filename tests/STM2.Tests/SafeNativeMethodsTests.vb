@@ -19,7 +19,7 @@ Public Class SafeNativeMethodsTests
         Assert.Equal(0, usb.open(0, held(0)))
         Assert.Equal(-1, held(1))
         Assert.Equal(0, usb.SI_GetPartNumber(held(0), part))
-        Assert.Equal(0, usb.SI_GetModemmlStatus(held(0), modem))
+        Assert.Equal(0, usb.SI_GetModemStatus(held(0), modem))
         Assert.Equal(0, usb.tx(held(0), "a line"))
         Assert.Equal(0, usb.rx(held(0), reply))
         Assert.Equal(0, usb.close(held(0)))
