@@ -159,9 +159,7 @@ Public Class ALNENEXGraph
 
     Public Sub New()
         MyBase.New()
-        ' All eight slots are filled before InitializeComponent and applyChanges, which touch
-        ' every entry.
-        ReDim lines(MAX_LINES - 1)
+        ' All eight slots are filled before applyChanges, which touches every entry.
         For i As Integer = 0 To MAX_LINES - 1
             lines(i) = New ALNENEXGraphLine()
         Next
@@ -172,14 +170,14 @@ Public Class ALNENEXGraph
         ' Set after applyChanges so updateData does nothing while the constructor is still
         ' running.
         ready = True
-        AddHandler Me.Resize, AddressOf ALNENEXGraph2D_Resize
+        AddHandler Me.Resize, AddressOf ALNENEXGraph_Resize
     End Sub
 
     ''' <summary>
     ''' Lays out the plot area and the title rectangles from the margins and the control's size, then
     ''' rebuilds the grid and the data view and repaints.
     ''' </summary>
-    Private Sub ALNENEXGraph2D_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ALNENEXGraph_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
         viewLeft = leftMargin
         viewTop = topMargin
         viewWidth = Math.Max(1, Me.Width - leftMargin - rightMargin)
@@ -368,11 +366,11 @@ Public Class ALNENEXGraph
     ''' True when any enabled line is scrolling.
     ''' </summary>
     Public Function scrollFlag() As Boolean
-        Dim f As Boolean = False
+        Dim anyScrolling As Boolean = False
         For i As Integer = 0 To MAX_LINES - 1
-            f = f Or (lines(i).xAxisScrollFlag And lines(i).enabled)
+            anyScrolling = anyScrolling Or (lines(i).xAxisScrollFlag And lines(i).enabled)
         Next
-        Return f
+        Return anyScrolling
     End Function
 
     ''' <summary>
@@ -399,7 +397,7 @@ Public Class ALNENEXGraph
     End Sub
 
     ''' <summary>
-    ''' The same points array goes to every enabled line, and only its last element is appended.
+    ''' The same points array goes to every enabled line, and only points(nPoints - 1) is appended.
     ''' </summary>
     Public Function appendData(ByVal nPoints As Integer, ByRef points() As PointF) As Boolean
         Dim scroll As Boolean = False
@@ -452,12 +450,11 @@ Public Class ALNENEXGraph
     ''' panel and is dropped, 0.0 becomes the only solid line, and 0.2 ends the loop.
     ''' </summary>
     Private Sub updateGrid()
-        Dim y As Single
         Dim i As Integer
-        Dim yzero As Single
+        Dim yValue As Single
         Dim ypos As Single
         Dim xpos As Single
-        Dim xzero As Single
+        Dim xValue As Single
         Dim xFactor As Single
         Dim yFactor As Single
 
@@ -472,18 +469,17 @@ Public Class ALNENEXGraph
         gridPathVertSolid = New GraphicsPath()
 
         If (yGridEnable) Then
-            yzero = yMinRange
+            yValue = yMinRange
             yFactor = ViewPanel.Height / (yMaxRange - yMinRange)
             Dim yfirst As Single = Math.Floor(yMinRange / yGridResolution) * yGridResolution
             i = 0
-            y = yGridResolution
-            ' The test sees the yzero of the previous pass, so the inner If drops the first value
+            ' The test sees the yValue of the previous pass, so the inner If drops the first value
             ' past yMaxRange. yGridResolution must be positive: a negative step never carries
-            ' yzero past yMaxRange.
-            While yzero <= yMaxRange
-                yzero = i * yGridResolution + yfirst
-                If yzero <= yMaxRange Then
-                    ypos = ViewPanel.Height - (yzero - yMinRange) * yFactor
+            ' yValue past yMaxRange.
+            While yValue <= yMaxRange
+                yValue = i * yGridResolution + yfirst
+                If yValue <= yMaxRange Then
+                    ypos = ViewPanel.Height - (yValue - yMinRange) * yFactor
                     ' Lines within 5 px of the top or bottom edge are skipped so they do not sit
                     ' on the border.
                     If 5 < ypos And ypos < ViewPanel.Height - 5 Then
@@ -492,9 +488,9 @@ Public Class ALNENEXGraph
                         ' A line within 1% of the resolution from zero is drawn solid. A line
                         ' within 0.001 of a whole number is major, the rest are minor. With
                         ' resolution 0.2, 1.0 is major and 0.4 is minor.
-                        If yGridSolidZero And yGridResolution / 100 > Math.Abs(yzero) Then
+                        If yGridSolidZero And yGridResolution / 100 > Math.Abs(yValue) Then
                             gridPathHorzSolid.AddPath(gridPath, False)
-                        ElseIf 0.001 > Math.Abs(yzero - Math.Floor(yzero)) Then
+                        ElseIf 0.001 > Math.Abs(yValue - Math.Floor(yValue)) Then
                             gridPathHorzMajor.AddPath(gridPath, False)
                         Else
                             gridPathHorzMinor.AddPath(gridPath, False)
@@ -507,22 +503,22 @@ Public Class ALNENEXGraph
         End If
 
         If xGridEnable Then
-            xzero = xMinRange
+            xValue = xMinRange
             ' Uses xRange rather than xMaxRange - xMinRange, so both must agree when the limits
             ' change.
             xFactor = ViewPanel.Width / xRange
             Dim xfirst As Single = Math.Floor(xMinRange / xGridResolution) * xGridResolution
             i = 0
-            While xzero <= xMaxRange
-                xzero = i * xGridResolution + xfirst
-                If xzero <= xMaxRange Then
-                    xpos = (xzero - xMinRange) * xFactor
+            While xValue <= xMaxRange
+                xValue = i * xGridResolution + xfirst
+                If xValue <= xMaxRange Then
+                    xpos = (xValue - xMinRange) * xFactor
                     If 5 < xpos And xpos < ViewPanel.Width - 5 Then
                         Dim gridPath As GraphicsPath = New GraphicsPath()
                         gridPath.AddLine(xpos, 1, xpos, ViewPanel.Height - 1)
-                        If xGridSolidZero And xGridResolution / 100 > Math.Abs(xzero) Then
+                        If xGridSolidZero And xGridResolution / 100 > Math.Abs(xValue) Then
                             gridPathVertSolid.AddPath(gridPath, False)
-                        ElseIf 0.001 > Math.Abs(xzero - Math.Floor(xzero)) Then
+                        ElseIf 0.001 > Math.Abs(xValue - Math.Floor(xValue)) Then
                             gridPathVertMajor.AddPath(gridPath, False)
                         Else
                             gridPathVertMinor.AddPath(gridPath, False)
@@ -540,10 +536,6 @@ Public Class ALNENEXGraph
     ''' top.
     ''' </summary>
     Private Sub vp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ViewPanel.Paint
-
-
-        ' background rectangle view
-        Dim viewArea As Rectangle = New Rectangle(0, 0, ViewPanel.Bounds.Width, ViewPanel.Bounds.Height)
 
         ' grid lines of the plotting window
         If Not IsNothing(gridPathHorzMajor) Then
@@ -593,33 +585,32 @@ Public Class ALNENEXGraph
             Dim tickLength As Integer
             Dim lastY As Single = viewHeight
             Dim yMin As Single = yMinRange
-            ' Shadows the field of the same name. 1% of the tick step is the tolerance both for
+            ' 1% of the tick step is the tolerance both for
             ' skipping ticks at zero, which is drawn below, and for matching label multiples.
-            Dim yStep As Double = yAxisTickResolution * 0.01
+            Dim tolerance As Double = yAxisTickResolution * 0.01
             tickLength = tickLengthMajor
             Dim yScale As Double = viewHeight / (yMaxRange - yMinRange)
             Dim labelSize As SizeF = New SizeF(leftMargin - tickLengthMajor, 25)
             ' Labels go on multiples of textResolution * tickResolution. With the defaults 1 * 1 =
             ' 1, only whole numbers are labelled.
-            Dim yLabels As Single = yAxisTextResolution * yAxisTickResolution
-            Dim i As Integer = 1
-            Dim zero As Double = Math.Floor(yMin / yAxisTickResolution) * yAxisTickResolution
+            Dim yLabelStep As Single = yAxisTextResolution * yAxisTickResolution
+            Dim yValue As Double = Math.Floor(yMin / yAxisTickResolution) * yAxisTickResolution
             ' Starts one step below the range so no tick is lost to rounding. Ticks outside the
             ' range are filtered further down.
-            If zero < yMin Then zero = zero - yAxisTickResolution
+            If yValue < yMin Then yValue = yValue - yAxisTickResolution
             ' Pixel row of the value 0. Loop labels within epsy of it are skipped because zero
             ' gets its own label.
             Dim zeroPos As Single = viewHeight - (-yMinRange * yScale)
             ' paint major ticks and labels for yaxis
-            While zero < yMaxRange
-                If Math.Abs(zero) > yStep Then
-                    Dim ypos As Single = viewHeight - (zero - yMinRange) * yScale
-                    label = zero.ToString("F" + yAxisDigits.ToString)
-                    If yMinRange <= zero And zero <= yMaxRange Then
+            While yValue < yMaxRange
+                If Math.Abs(yValue) > tolerance Then
+                    Dim ypos As Single = viewHeight - (yValue - yMinRange) * yScale
+                    label = yValue.ToString("F" + yAxisDigits.ToString)
+                    If yMinRange <= yValue And yValue <= yMaxRange Then
                         tickLength = tickLengthMajor
                         e.Graphics.DrawLine(tickPen, viewLeft - tickLength, viewTop + ypos, viewLeft, viewTop + ypos)
                         ' draw label
-                        If Math.Abs(zero / yLabels - Math.Floor(zero / yLabels)) < yStep Then
+                        If Math.Abs(yValue / yLabelStep - Math.Floor(yValue / yLabelStep)) < tolerance Then
                             textSize = e.Graphics.MeasureString(label, yAxisFontMajor, labelSize, yAxisFormat, label.Length, 1)
                             rect = New RectangleF(viewLeft - tickLength - textSize.Width, viewTop + ypos - textSize.Height / 2, textSize.Width, textSize.Height)
                             Dim epsy As Single = textSize.Height * 0.75
@@ -634,14 +625,14 @@ Public Class ALNENEXGraph
                         End If
                     End If
                 End If
-                zero = zero + yAxisTickResolution
+                yValue = yValue + yAxisTickResolution
             End While
             ' The minimum, zero and maximum labels are always drawn, outside the spacing rules.
             ' With the defaults (-0.1..0.1, tick 1) the loop labels nothing and only these three
             ' appear.
-            zero = yMin
-            Dim ypos1 As Single = viewHeight - (zero - yMinRange) * yScale
-            label = zero.ToString("F" + yAxisDigits.ToString)
+            yValue = yMin
+            Dim ypos1 As Single = viewHeight - (yValue - yMinRange) * yScale
+            label = yValue.ToString("F" + yAxisDigits.ToString)
             tickLength = tickLengthMajor
             e.Graphics.DrawLine(tickPen, viewLeft - tickLength, viewTop + ypos1, viewLeft, viewTop + ypos1)
             textSize = e.Graphics.MeasureString(label, yAxisFontMajor, labelSize, yAxisFormat, label.Length, 1)
@@ -650,9 +641,9 @@ Public Class ALNENEXGraph
 
             ' Zero gets a label only when it lies strictly inside the range.
             If yMin < 0 And 0 < yMaxRange Then
-                zero = 0
-                ypos1 = viewHeight - (zero - yMinRange) * yScale
-                label = zero.ToString("F" + yAxisDigits.ToString)
+                yValue = 0
+                ypos1 = viewHeight - (yValue - yMinRange) * yScale
+                label = yValue.ToString("F" + yAxisDigits.ToString)
                 tickLength = tickLengthMajor
                 e.Graphics.DrawLine(tickPen, viewLeft - tickLength, viewTop + ypos1, viewLeft, viewTop + ypos1)
                 textSize = e.Graphics.MeasureString(label, yAxisFontMajor, labelSize, yAxisFormat, label.Length, 1)
@@ -660,9 +651,9 @@ Public Class ALNENEXGraph
                 e.Graphics.DrawString(label, yAxisFontMajor, yAxisBrush, rect, yAxisFormat)
             End If
 
-            zero = yMaxRange
-            ypos1 = viewHeight - (zero - yMinRange) * yScale
-            label = zero.ToString("F" + yAxisDigits.ToString)
+            yValue = yMaxRange
+            ypos1 = viewHeight - (yValue - yMinRange) * yScale
+            label = yValue.ToString("F" + yAxisDigits.ToString)
             tickLength = tickLengthMajor
             e.Graphics.DrawLine(tickPen, viewLeft - tickLength, viewTop + ypos1, viewLeft, viewTop + ypos1)
             textSize = e.Graphics.MeasureString(label, yAxisFontMajor, labelSize, yAxisFormat, label.Length, 1)
@@ -672,47 +663,47 @@ Public Class ALNENEXGraph
 
         ' x-axis
         If xAxisEnabled Then
-            Dim xLast As Single
-            Dim xLabelInterval As Single
-            Dim xTextInterval As Single
+            Dim xFirst As Single
+            Dim xLastMajorLabel As Single
+            Dim xLastLabel As Single
             Dim tickLength As Integer
-            Dim xZero As Single
+            Dim xValue As Single
             Dim xPos As Single
             Dim xScale As Single
             ' The first tick is aligned down to the tick resolution, e.g. xMinRange 125 with
             ' resolution 10 starts at 120.
-            xLast = Math.Floor(xMinRange / xAxisTickResolution) * xAxisTickResolution
-            xLabelInterval = xLast
-            xTextInterval = xLast
+            xFirst = Math.Floor(xMinRange / xAxisTickResolution) * xAxisTickResolution
+            xLastMajorLabel = xFirst
+            xLastLabel = xFirst
             tickLength = tickLengthMajor
             Dim i As Integer
             xScale = viewWidth / xRange
             Dim labelSize As SizeF = New SizeF(leftMargin - tickLengthMajor, 25)
 
-            ' xZero starts at 0, so no ticks are drawn when xMaxRange is negative.
+            ' xValue starts at 0, so no ticks are drawn when xMaxRange is negative.
             ' xAxisTickResolution must be positive for the loop to end.
-            While xZero <= xMaxRange
-                xZero = i * xAxisTickResolution + xLast
-                xPos = (xZero - xMinRange) * xScale
+            While xValue <= xMaxRange
+                xValue = i * xAxisTickResolution + xFirst
+                xPos = (xValue - xMinRange) * xScale
                 ' Minutes:seconds with whole seconds, e.g. 125 gives "2:05".
                 If Me.xAxisTextFormatAsTime Then
-                    Dim min As Single = Math.Floor(xZero / 60)
-                    label = min.ToString + ":" + Math.Floor(xZero - 60 * min).ToString("00")
+                    Dim min As Single = Math.Floor(xValue / 60)
+                    label = min.ToString + ":" + Math.Floor(xValue - 60 * min).ToString("00")
                 Else
-                    label = xZero.ToString("F" + xAxisDigits.ToString)
+                    label = xValue.ToString("F" + xAxisDigits.ToString)
                 End If
-                If xMinRange <= xZero And xZero <= xMaxRange Then
+                If xMinRange <= xValue And xValue <= xMaxRange Then
                     ' A tick is major when it is within 0.01 of a whole number. With resolution 1
                     ' every tick is major, so the minor branch needs a fractional resolution.
-                    If 0.01 > Math.Abs(xZero - Math.Floor(xZero)) Then
+                    If 0.01 > Math.Abs(xValue - Math.Floor(xValue)) Then
                         tickLength = tickLengthMajor
                         e.Graphics.DrawLine(tickPen, viewLeft + xPos, viewBottom, viewLeft + xPos, viewBottom + tickLength)
                         ' Labels are spaced by the major interval, counted from the first aligned
                         ' tick. With 0..60 and interval 60, the only label is "1:00". X labels are
                         ' measured and drawn with the y-axis font and format.
-                        If xZero - xLabelInterval >= xAxisTextMajorInterval Then
-                            xLabelInterval = xZero
-                            xTextInterval = xZero
+                        If xValue - xLastMajorLabel >= xAxisTextMajorInterval Then
+                            xLastMajorLabel = xValue
+                            xLastLabel = xValue
                             ' Display text per xAxis Major Interval
                             textSize = e.Graphics.MeasureString(label, yAxisFontMajor, labelSize, yAxisFormat, label.Length, 1)
                             rect = New RectangleF(viewLeft + xPos - textSize.Width / 2, viewBottom + tickLengthMajor, textSize.Width, textSize.Height)
@@ -723,8 +714,8 @@ Public Class ALNENEXGraph
                             ' Display text per xAxis Minor Interval according to font
                             tickLength = tickLengthMinor
                             e.Graphics.DrawLine(tickPen, viewLeft + xPos, viewBottom, viewLeft + xPos, viewBottom + tickLength)
-                            If xZero - xTextInterval > xAxisTextMinorInterval Then
-                                xTextInterval = xZero
+                            If xValue - xLastLabel > xAxisTextMinorInterval Then
+                                xLastLabel = xValue
                                 ' display text per xAxis Minor Interval
                                 textSize = e.Graphics.MeasureString(label, yAxisFontMinor, labelSize, yAxisFormat, label.Length, 1)
                                 ' Minor text is drawn only if its height fits within one unit's

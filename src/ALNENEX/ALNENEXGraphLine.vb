@@ -118,17 +118,17 @@ Partial Public Class ALNENEXGraphLine
                     Else
                         ' Neither end is strictly inside the clip rectangle. A segment spanning
                         ' both edges is drawn on both.
-                        Dim clipTTB As Boolean = view(p1).Y < clipRect.Top
-                        Dim clipBTT As Boolean = view(p1).Y >= clipRect.Bottom
-                        Dim clipTB As Boolean = view(p2).Y < clipRect.Top
-                        Dim clipBT As Boolean = view(p2).Y >= clipRect.Bottom
+                        Dim firstAboveTop As Boolean = view(p1).Y < clipRect.Top
+                        Dim firstBelowBottom As Boolean = view(p1).Y >= clipRect.Bottom
+                        Dim secondAboveTop As Boolean = view(p2).Y < clipRect.Top
+                        Dim secondBelowBottom As Boolean = view(p2).Y >= clipRect.Bottom
 
-                        If clipTTB Or clipTB Then
-                            e.Graphics.DrawLine(clipPen, New Drawing.Point(view(p1).X, clipRect.Top + 0), _
-                                                         New Drawing.Point(view(p2).X, clipRect.Top + 0))
+                        If firstAboveTop Or secondAboveTop Then
+                            e.Graphics.DrawLine(clipPen, New Drawing.Point(view(p1).X, clipRect.Top), _
+                                                         New Drawing.Point(view(p2).X, clipRect.Top))
                         End If
 
-                        If clipBTT Or clipBT Then
+                        If firstBelowBottom Or secondBelowBottom Then
                             ' Bottom is exclusive, so the last visible row is Bottom - 1.
                             e.Graphics.DrawLine(clipPen, New Drawing.Point(view(p1).X, clipRect.Bottom - 1), _
                                                          New Drawing.Point(view(p2).X, clipRect.Bottom - 1))
@@ -215,24 +215,24 @@ Partial Public Class ALNENEXGraphLine
                 n = m + 1
                 If 0 <= m And n < maxPoints Then
                     Dim g As Graphics = vp.CreateGraphics
-                    Dim clipRect As Rectangle = New Rectangle(0, 0, vsz.X + 0, vsz.Y + 0)
+                    Dim clipRect As Rectangle = New Rectangle(0, 0, vsz.X, vsz.Y)
                     Try
                         If view(m).X > 0 And view(n).X > 0 Then
                             If (view(m).Y < clipRect.Bottom And view(m).Y > clipRect.Top) Or _
                                (view(n).Y < clipRect.Bottom And view(n).Y > clipRect.Top) Then
                                 g.DrawLine(pen, view(m), view(n))
                             Else
-                                Dim clipTTB As Boolean = view(m).Y < clipRect.Top
-                                Dim clipBTT As Boolean = view(m).Y >= clipRect.Bottom
-                                Dim clipTB As Boolean = view(n).Y < clipRect.Top
-                                Dim clipBT As Boolean = view(n).Y >= clipRect.Bottom
+                                Dim firstAboveTop As Boolean = view(m).Y < clipRect.Top
+                                Dim firstBelowBottom As Boolean = view(m).Y >= clipRect.Bottom
+                                Dim secondAboveTop As Boolean = view(n).Y < clipRect.Top
+                                Dim secondBelowBottom As Boolean = view(n).Y >= clipRect.Bottom
 
-                                If clipTTB Or clipTB Then
-                                    g.DrawLine(clipPen, New Drawing.Point(view(m).X, clipRect.Top + 0), _
-                                                        New Drawing.Point(view(n).X, clipRect.Top + 0))
+                                If firstAboveTop Or secondAboveTop Then
+                                    g.DrawLine(clipPen, New Drawing.Point(view(m).X, clipRect.Top), _
+                                                        New Drawing.Point(view(n).X, clipRect.Top))
                                 End If
 
-                                If clipBTT Or clipBT Then
+                                If firstBelowBottom Or secondBelowBottom Then
                                     g.DrawLine(clipPen, New Drawing.Point(view(m).X, clipRect.Bottom - 1), _
                                                         New Drawing.Point(view(n).X, clipRect.Bottom - 1))
                                 End If

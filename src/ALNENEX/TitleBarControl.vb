@@ -57,9 +57,9 @@ Public Class TitleBarControl
     ''' <param name="state"></param>
     Sub Checked(state As Boolean)
         ' The old value is kept so apply and Refresh run only when the state actually changes.
-        Dim temp As Boolean = Me.state
+        Dim wasChecked As Boolean = Me.state
         Me.state = state
-        If temp <> state Then
+        If wasChecked <> state Then
             apply()
             Refresh()
         End If
@@ -142,22 +142,13 @@ Public Class TitleBarControl
     ''' Sizes the title and the whole control, based on the title text when autoscale is set.
     ''' </summary>
     Sub apply()
-        Dim titlefont As Font = titleFontNormal
-        If state Then titlefont = titleFontBold
-        Dim sf As New StringFormat(StringFormatFlags.NoClip)
-        sf.LineAlignment = StringAlignment.Center
-        sf.Alignment = StringAlignment.Center
-
         If autoscale Then
             Dim g As Graphics = CreateGraphics()
-            Dim sizeCheck As New SizeF(Me.Width, Me.Height - buttonHeight)
 
             title.Top = 0
             title.Left = 0
 
             If vertical Then
-                ' Apply it now so autosize can determine height of title
-                sf.FormatFlags = StringFormatFlags.DirectionVertical
                 '
                 ' Apply bar width based on text height.
                 '
@@ -220,8 +211,6 @@ Public Class TitleBarControl
         If state Then titlefont = titleFontBold
 
         If Me.Visible Then
-            ' Define the box the text is to be drawn within.
-            Dim sz As New SizeF(title.Width, title.Height)
             Dim sf As New StringFormat(StringFormatFlags.NoClip)
 
             ' Draw the string using the StringFormat object.
@@ -229,7 +218,6 @@ Public Class TitleBarControl
             If vertical Then
                 sf.FormatFlags = StringFormatFlags.DirectionVertical
             End If
-            Dim rz As SizeF = e.Graphics.MeasureString(titleText, title.Font)
 
             e.Graphics.FillRectangle(titleBackBrush, title.Left, title.Top, title.Width, title.Height)
             If vertical Then
