@@ -42,17 +42,17 @@ Public Class DisplaySettings
         End If
 
         If optUnits(0).Checked Then
-            glUnits = 0
+            glUnits = UNITS_KA
         ElseIf optUnits(1).Checked Then
-            glUnits = 1
+            glUnits = UNITS_NM
         ElseIf optUnits(2).Checked Then
-            glUnits = 2
+            glUnits = UNITS_A
         End If
 
         If 1 <= numFilter.Value And numFilter.Value <= 99 Then
 
             Dim I As Integer
-            For I = 0 To 7
+            For I = 0 To LAST_CHAN
                 gcRateFilter(I).Size = numFilter.Value
             Next I
         End If

@@ -88,9 +88,9 @@ Module modUtil
     ''' The glUnits choices: kÅ thickness, mass, Å thickness.
     ''' </summary>
     Public Enum enmUnitsShow
-        Angstrom = 0
+        KiloAngstrom = 0
         Gram = 1
-        Kilo = 2
+        Angstrom = 2
     End Enum
 
     ''' <summary>

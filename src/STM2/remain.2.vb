@@ -19,9 +19,6 @@ Partial Friend Class remain
 
 
     Private Sub remain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' e.Cancel is written back unchanged below, so this handler never stops the close.
-        Dim Cancel As Boolean = e.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = e.CloseReason
 		' Timers are stopped before the sensor link is closed and released, so no tick uses
 		' gQPodV2 after it is set to Nothing.
 		tmrRun.Enabled = False
@@ -35,7 +32,6 @@ Partial Friend Class remain
 		My.Settings.mainSizeY = Size.Height
         ' The setup file is written on every close, whatever the CloseReason.
         IniWrite(SetupFile)
-        e.Cancel = Cancel
     End Sub
     Private Sub remain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Try
@@ -122,7 +118,7 @@ Partial Friend Class remain
 				.yGridResolution = Math.Floor(Math.Abs(.lines(0).yMaxRange - .lines(0).yMinRange) * 0.2)
 				.yAxisTickResolution = Math.Floor(Math.Abs(.lines(0).yMaxRange - .lines(0).yMinRange) * 0.2)
 
-				For i As Integer = 0 To 7
+				For i As Integer = 0 To LAST_CHAN
 					.lines(i).xMinRange = 0.0F
 				Next i
 				.applyChanges()
@@ -133,7 +129,7 @@ Partial Friend Class remain
 				.yGridResolution = Math.Floor(Math.Abs(.lines(0).yMaxRange - .lines(0).yMinRange) * 0.2)
 				.yAxisTickResolution = Math.Floor(Math.Abs(.lines(0).yMaxRange - .lines(0).yMinRange) * 0.2)
 
-				For i As Integer = 0 To 7
+				For i As Integer = 0 To LAST_CHAN
 					.lines(i).xMinRange = 0.0F
 				Next i
 				.applyChanges()
@@ -153,7 +149,7 @@ Partial Friend Class remain
 				End If
 				.yAxisTickResolution = .yGridResolution
 
-				For i As Integer = 0 To 7
+				For i As Integer = 0 To LAST_CHAN
 					.lines(i).xMinRange = 0.0F
 				Next i
 				.applyChanges()

@@ -28,7 +28,7 @@ Partial Friend Class remain
         Dim Index As Short
 
         Try
-            Dim o As New iniFile(sFileName)
+            Dim ini As New iniFile(sFileName)
 
             ' The iniFile is constructed before this check. An empty name exits without setting
             ' SetupFile or changing any setting.
@@ -37,13 +37,13 @@ Partial Friend Class remain
             End If
 
             ' A file that is missing only produces a notice, and loading carries on.
-            If Not o.IsOpen Then
+            If Not ini.IsOpen Then
                 MsgBox(sFileName & " Not Found." & Chr(13) & Chr(10) & "Continuing with defaults.", vbInformation)
             End If
             ' SetupFile is recorded even when the file could not be opened.
             SetupFile = sFileName
 
-            With o
+            With ini
 
                 ' Application
                 sSection = "Application"
@@ -59,12 +59,12 @@ Partial Friend Class remain
                 ' These fallbacks are set before the sensor section is read, so density, Z-factor
                 ' and tooling hold 1, 1 and 100 even if the load stops early. All 8 filters take
                 ' their size from the same "Filter" key.
-                For Index = 0 To 7
+                For Index = 0 To LAST_CHAN
                     gcRateFilter(Index) = New cFilter
                     gcRateFilter(Index).Size = .ReadIniStr(sSection, "Filter", "1")
-                    gdDensity(Index) = 1
-                    gdZFactor(Index) = 1
-                    gdTooling(Index) = 100
+                    gdDensity(Index) = DEFAULT_DENSITY
+                    gdZFactor(Index) = DEFAULT_ZFACTOR
+                    gdTooling(Index) = DEFAULT_TOOLING
                 Next
 
                 Select Case glIniVer
@@ -211,10 +211,10 @@ Partial Friend Class remain
                 gsLogFile = .ReadIniStr(sSection, "LogFile", "STM2.log")
                 glLogMultiple = CDbl(.ReadIniStr(sSection, "LogMultiple", "1"))
                 sSection = "STM-2"
-                For Index = 0 To 7
+                For Index = 0 To LAST_CHAN
                     ' The name is cleared first, so a failure later in this pass leaves it empty
                     ' rather than stale.
-                    gsChanName(Index) = New String("")
+                    gsChanName(Index) = ""
                     ' & binds looser than +, so Index + 1 is added first and the keys run from
                     ' "Sensor 1" to "Sensor 8".
                     sKey = "Sensor " & Index + 1
@@ -227,16 +227,16 @@ Partial Friend Class remain
                             ' Density is stored times 1000, so 2700 gives 2.7. The default field
                             ' of 100 gives 0.1, which is below 0.5, so a missing key ends up as 1.
                             gdDensity(Index) = .ReadIniStr(sSection, sKey, sKey & sDefault, 2, ";") / 1000
-                            If gdDensity(Index) < 0.5 Or 99.99 < gdDensity(Index) Then gdDensity(Index) = 1
+                            If gdDensity(Index) < MIN_DENSITY Or MAX_DENSITY < gdDensity(Index) Then gdDensity(Index) = DEFAULT_DENSITY
                             ' Z-factor is also stored times 1000, so 1000 gives 1.0. The default
                             ' field of 100 gives 0.1, which is inside the 0.1 to 9.999 range and
                             ' is kept.
                             gdZFactor(Index) = .ReadIniStr(sSection, sKey, sKey & sDefault, 3, ";") / 1000
-                            If gdZFactor(Index) < 0.1 Or 9.999 < gdZFactor(Index) Then gdZFactor(Index) = 1
+                            If gdZFactor(Index) < MIN_ZFACTOR Or MAX_ZFACTOR < gdZFactor(Index) Then gdZFactor(Index) = DEFAULT_ZFACTOR
                             ' Tooling is stored times 100, so 8500 gives 85. The default 10000
                             ' gives 100, and anything outside 10 to 399 is reset to 100.
                             gdTooling(Index) = .ReadIniStr(sSection, sKey, sKey & sDefault, 4, ";") / 100
-                            If gdTooling(Index) < 10.0 Or 399 < gdTooling(Index) Then gdTooling(Index) = 100
+                            If gdTooling(Index) < MIN_TOOLING Or MAX_TOOLING < gdTooling(Index) Then gdTooling(Index) = DEFAULT_TOOLING
                             gsChanSN(Index) = Trim(.ReadIniStr(sSection, sKey, sKey & sDefault, 5, ";"))
                             ' Field 6 goes through Boolean.Parse, so any text other than True or
                             ' False throws here, which ends the whole load. qpodsRows must already
@@ -246,7 +246,7 @@ Partial Friend Class remain
                     End Select
                 Next
             End With
-            o = Nothing
+            ini = Nothing
         Catch ex As Exception
             ' The full exception text is shown, and every setting after the failing read stays
             ' unloaded.

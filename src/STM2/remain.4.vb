@@ -8,11 +8,11 @@ Partial Class remain
     ''' </summary>
     Sub IniWrite(ByRef sFileName As String)
         ' write current configuration to file
-        Dim myCB As CheckBox
+        Dim showBox As CheckBox
         Dim nChan As Short
-        Dim sSection As String
-        Dim s As String
-        Dim errMsg As String
+        Dim freqField As String
+        Dim sensorLine As String
+        Dim iniText As String
 
         Try
 
@@ -22,99 +22,99 @@ Partial Class remain
                 ' A name with no folder separator is placed in the application folder. Any name
                 ' containing one is used as given, relative or not.
                 If (Not sFileName.Contains(IO.Path.DirectorySeparatorChar)) Then sFileName = My.Application.Info.DirectoryPath & "\" & sFileName
-                errMsg = "[Application]" & ControlChars.NewLine
+                iniText = "[Application]" & ControlChars.NewLine
                 ' Packs the version into one number, Major*100 + Minor*10 + Revision. For example,
                 ' version 2.3.4 gives 234.
-                errMsg = errMsg & "IniVer=" & My.Application.Info.Version.Major * 100 + My.Application.Info.Version.Minor * 10 + My.Application.Info.Version.Revision & ControlChars.NewLine
-                errMsg = errMsg & "OnTop=" & gnOnTop & ControlChars.NewLine
-                errMsg = errMsg & "Locked=" & gbEditLocked & ControlChars.NewLine
-                errMsg = errMsg & "Units=" & glUnits & ControlChars.NewLine
-                errMsg = errMsg & "Rate=" & glRate & ControlChars.NewLine
+                iniText = iniText & "IniVer=" & My.Application.Info.Version.Major * 100 + My.Application.Info.Version.Minor * 10 + My.Application.Info.Version.Revision & ControlChars.NewLine
+                iniText = iniText & "OnTop=" & gnOnTop & ControlChars.NewLine
+                iniText = iniText & "Locked=" & gbEditLocked & ControlChars.NewLine
+                iniText = iniText & "Units=" & glUnits & ControlChars.NewLine
+                iniText = iniText & "Rate=" & glRate & ControlChars.NewLine
                 ' Only the size of the first rate filter is stored.
-                errMsg = errMsg & "Filter=" & gcRateFilter(0).Size & ControlChars.NewLine
-                errMsg = errMsg & "View=" & View & ControlChars.NewLine
+                iniText = iniText & "Filter=" & gcRateFilter(0).Size & ControlChars.NewLine
+                iniText = iniText & "View=" & View & ControlChars.NewLine
                 ' The three frequencies are written as max;min;init. Each is rounded to a whole
                 ' number and zero-padded to seven digits, so 500000 becomes "0500000".
-                sSection = gdFreqMax.ToString("0000000") & ";" & gdFreqMin.ToString("0000000") & ";" & gdFreqInit.ToString("0000000")
-                errMsg = errMsg & "Freq=" & sSection & ControlChars.NewLine
-                errMsg = errMsg & "Sample=" & gnSample.ToString & ControlChars.NewLine
-                errMsg = errMsg & "RunNum=" & glRunNum & ControlChars.NewLine
+                freqField = gdFreqMax.ToString("0000000") & ";" & gdFreqMin.ToString("0000000") & ";" & gdFreqInit.ToString("0000000")
+                iniText = iniText & "Freq=" & freqField & ControlChars.NewLine
+                iniText = iniText & "Sample=" & gnSample.ToString & ControlChars.NewLine
+                iniText = iniText & "RunNum=" & glRunNum & ControlChars.NewLine
 
-                errMsg = errMsg & ControlChars.NewLine & "[Graph]" & ControlChars.NewLine
+                iniText = iniText & ControlChars.NewLine & "[Graph]" & ControlChars.NewLine
 
-                errMsg = errMsg & "XRange=" & rateGraph.lines(0).xRange.ToString & ControlChars.NewLine
-                errMsg = errMsg & "XUnits=" & glXUnits & ControlChars.NewLine
-                errMsg = errMsg & "XScroll=" & rateGraph.lines(0).xScrollFactor.ToString & ControlChars.NewLine
+                iniText = iniText & "XRange=" & rateGraph.lines(0).xRange.ToString & ControlChars.NewLine
+                iniText = iniText & "XUnits=" & glXUnits & ControlChars.NewLine
+                iniText = iniText & "XScroll=" & rateGraph.lines(0).xScrollFactor.ToString & ControlChars.NewLine
 
-                errMsg = errMsg & "Rate Graph Title=" & rateGraph.mainTitle & ControlChars.NewLine
-                errMsg = errMsg & "Graph X Title=" & rateGraph.xTitle & ControlChars.NewLine
-                errMsg = errMsg & "Rate Graph Y Title=" & rateGraph.yTitle & ControlChars.NewLine
-                errMsg = errMsg & "GraphXRange=" & rateGraph.lines(0).xMaxRange & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYMin=" & rateGraph.lines(0).yMinRange & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYMax=" & rateGraph.lines(0).yMaxRange & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphXGridResolution=" & rateGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYGridResolution=" & rateGraph.yGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYGridEnable=" & rateGraph.yGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphXGridResolution=" & rateGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphXGridEnable=" & rateGraph.xGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphXAxisEnable=" & rateGraph.xAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphXTickResolution=" & rateGraph.xAxisTickResolution & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYAxisEnable=" & rateGraph.yAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "rateGraphYTickResolution=" & rateGraph.yAxisTickResolution & ControlChars.NewLine
-                errMsg = errMsg & "xAxisTextMajorInterval=" & rateGraph.xAxisTextMajorInterval & ControlChars.NewLine
-                errMsg = errMsg & "xAxisTextMinorInterval=" & rateGraph.xAxisTextMinorInterval & ControlChars.NewLine
+                iniText = iniText & "Rate Graph Title=" & rateGraph.mainTitle & ControlChars.NewLine
+                iniText = iniText & "Graph X Title=" & rateGraph.xTitle & ControlChars.NewLine
+                iniText = iniText & "Rate Graph Y Title=" & rateGraph.yTitle & ControlChars.NewLine
+                iniText = iniText & "GraphXRange=" & rateGraph.lines(0).xMaxRange & ControlChars.NewLine
+                iniText = iniText & "rateGraphYMin=" & rateGraph.lines(0).yMinRange & ControlChars.NewLine
+                iniText = iniText & "rateGraphYMax=" & rateGraph.lines(0).yMaxRange & ControlChars.NewLine
+                iniText = iniText & "rateGraphXGridResolution=" & rateGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "rateGraphYGridResolution=" & rateGraph.yGridResolution & ControlChars.NewLine
+                iniText = iniText & "rateGraphYGridEnable=" & rateGraph.yGridEnable & ControlChars.NewLine
+                iniText = iniText & "rateGraphXGridResolution=" & rateGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "rateGraphXGridEnable=" & rateGraph.xGridEnable & ControlChars.NewLine
+                iniText = iniText & "rateGraphXAxisEnable=" & rateGraph.xAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "rateGraphXTickResolution=" & rateGraph.xAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "rateGraphYAxisEnable=" & rateGraph.yAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "rateGraphYTickResolution=" & rateGraph.yAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "xAxisTextMajorInterval=" & rateGraph.xAxisTextMajorInterval & ControlChars.NewLine
+                iniText = iniText & "xAxisTextMinorInterval=" & rateGraph.xAxisTextMinorInterval & ControlChars.NewLine
 
-                errMsg = errMsg & "Thick Graph Title=" & thickGraph.mainTitle & ControlChars.NewLine
-                errMsg = errMsg & "Thick Graph Y Title=" & thickGraph.yTitle & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYMin=" & thickGraph.lines(0).yMinRange & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYMax=" & thickGraph.lines(0).yMaxRange & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphXGridResolution=" & thickGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYGridResolution=" & thickGraph.yGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYGridEnable=" & thickGraph.yGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphXGridResolution=" & thickGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphXGridEnable=" & thickGraph.xGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphXAxisEnable=" & thickGraph.xAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphXTickResolution=" & thickGraph.xAxisTickResolution & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYAxisEnable=" & thickGraph.yAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "thickGraphYTickResolution=" & thickGraph.yAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "Thick Graph Title=" & thickGraph.mainTitle & ControlChars.NewLine
+                iniText = iniText & "Thick Graph Y Title=" & thickGraph.yTitle & ControlChars.NewLine
+                iniText = iniText & "thickGraphYMin=" & thickGraph.lines(0).yMinRange & ControlChars.NewLine
+                iniText = iniText & "thickGraphYMax=" & thickGraph.lines(0).yMaxRange & ControlChars.NewLine
+                iniText = iniText & "thickGraphXGridResolution=" & thickGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "thickGraphYGridResolution=" & thickGraph.yGridResolution & ControlChars.NewLine
+                iniText = iniText & "thickGraphYGridEnable=" & thickGraph.yGridEnable & ControlChars.NewLine
+                iniText = iniText & "thickGraphXGridResolution=" & thickGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "thickGraphXGridEnable=" & thickGraph.xGridEnable & ControlChars.NewLine
+                iniText = iniText & "thickGraphXAxisEnable=" & thickGraph.xAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "thickGraphXTickResolution=" & thickGraph.xAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "thickGraphYAxisEnable=" & thickGraph.yAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "thickGraphYTickResolution=" & thickGraph.yAxisTickResolution & ControlChars.NewLine
 
-                errMsg = errMsg & "Freq Graph Title=" & freqGraph.mainTitle & ControlChars.NewLine
-                errMsg = errMsg & "Freq Graph Y Title=" & freqGraph.yTitle & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYMin=" & freqGraph.lines(0).yMinRange & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYMax=" & freqGraph.lines(0).yMaxRange & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphXGridResolution=" & freqGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYGridResolution=" & freqGraph.yGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYGridEnable=" & freqGraph.yGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphXGridResolution=" & freqGraph.xGridResolution & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphXGridEnable=" & freqGraph.xGridEnable & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphXAxisEnable=" & freqGraph.xAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphXTickResolution=" & freqGraph.xAxisTickResolution & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYAxisEnable=" & freqGraph.yAxisEnabled & ControlChars.NewLine
-                errMsg = errMsg & "freqGraphYTickResolution=" & freqGraph.yAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "Freq Graph Title=" & freqGraph.mainTitle & ControlChars.NewLine
+                iniText = iniText & "Freq Graph Y Title=" & freqGraph.yTitle & ControlChars.NewLine
+                iniText = iniText & "freqGraphYMin=" & freqGraph.lines(0).yMinRange & ControlChars.NewLine
+                iniText = iniText & "freqGraphYMax=" & freqGraph.lines(0).yMaxRange & ControlChars.NewLine
+                iniText = iniText & "freqGraphXGridResolution=" & freqGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "freqGraphYGridResolution=" & freqGraph.yGridResolution & ControlChars.NewLine
+                iniText = iniText & "freqGraphYGridEnable=" & freqGraph.yGridEnable & ControlChars.NewLine
+                iniText = iniText & "freqGraphXGridResolution=" & freqGraph.xGridResolution & ControlChars.NewLine
+                iniText = iniText & "freqGraphXGridEnable=" & freqGraph.xGridEnable & ControlChars.NewLine
+                iniText = iniText & "freqGraphXAxisEnable=" & freqGraph.xAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "freqGraphXTickResolution=" & freqGraph.xAxisTickResolution & ControlChars.NewLine
+                iniText = iniText & "freqGraphYAxisEnable=" & freqGraph.yAxisEnabled & ControlChars.NewLine
+                iniText = iniText & "freqGraphYTickResolution=" & freqGraph.yAxisTickResolution & ControlChars.NewLine
 
-                errMsg = errMsg & ControlChars.NewLine & "[DataLog]" & ControlChars.NewLine
-                errMsg = errMsg & "LogEnabled=" & glLogEnabled & ControlChars.NewLine
-                errMsg = errMsg & "LogType=" & gnLogType & ControlChars.NewLine
-                errMsg = errMsg & "LogFile=" & gsLogFile & ControlChars.NewLine
-                errMsg = errMsg & "LogMultiple=" & glLogMultiple.ToString & ControlChars.NewLine
+                iniText = iniText & ControlChars.NewLine & "[DataLog]" & ControlChars.NewLine
+                iniText = iniText & "LogEnabled=" & glLogEnabled & ControlChars.NewLine
+                iniText = iniText & "LogType=" & gnLogType & ControlChars.NewLine
+                iniText = iniText & "LogFile=" & gsLogFile & ControlChars.NewLine
+                iniText = iniText & "LogMultiple=" & glLogMultiple.ToString & ControlChars.NewLine
 
-                errMsg = errMsg & ControlChars.NewLine & "[STM-2]" & ControlChars.NewLine
+                iniText = iniText & ControlChars.NewLine & "[STM-2]" & ControlChars.NewLine
 
                 ' Always exactly eight channels, 0 to 7. qpodsRows needs at least eight rows, and
                 ' its QPODS_TABLE_SHOW column must hold CheckBoxes, or the cast fails.
-                For nChan = 0 To 7
-                    myCB = qpodsRows(nChan, QPODS_TABLE_SHOW)
+                For nChan = 0 To LAST_CHAN
+                    showBox = qpodsRows(nChan, QPODS_TABLE_SHOW)
                     ' Fields are name;density;Z;tooling;serial;shown. They are scaled and rounded
                     ' to integers: density 2.7 gives "2700", Z 0.381 gives "381", tooling 1.0
                     ' gives "100".
-                    s = "Sensor " & nChan + 1 & "=" & gsChanName(nChan) & ";" & (gdDensity(nChan) * 1000).ToString("#00") _
-                    & ";" & (gdZFactor(nChan) * 1000).ToString("#000") & ";" & (gdTooling(nChan) * 100).ToString("#00") & ";" & gsChanSN(nChan) & ";" & myCB.Checked.ToString & ControlChars.NewLine
-                    errMsg = errMsg & s
+                    sensorLine = "Sensor " & nChan + 1 & "=" & gsChanName(nChan) & ";" & (gdDensity(nChan) * 1000).ToString("#00") _
+                    & ";" & (gdZFactor(nChan) * 1000).ToString("#000") & ";" & (gdTooling(nChan) * 100).ToString("#00") & ";" & gsChanSN(nChan) & ";" & showBox.Checked.ToString & ControlChars.NewLine
+                    iniText = iniText & sensorLine
                 Next nChan
 
                 ' Replaces the whole file. A failure anywhere above jumps to Catch, so neither the
                 ' file nor the settings below get written.
-                System.IO.File.WriteAllText(sFileName, errMsg)
+                System.IO.File.WriteAllText(sFileName, iniText)
             End If
 
             ' write mostly graph config to App settings database
@@ -194,7 +194,7 @@ Partial Class remain
     End Sub
 
     Private Sub FormSize()
-        Dim myCB As CheckBox
+        Dim showBox As CheckBox
         Dim nChan As Short
         Dim idRowIndex As Integer
 
@@ -204,10 +204,9 @@ Partial Class remain
             ' kept in the id cell.
             gridView.Rows.Clear()
             activityRowCount = 0
-            ' one time configuration of sub components
-            For nChan = 0 To 7
-                myCB = qpodsRows(nChan, QPODS_TABLE_SHOW)
-                If (myCB.Checked) Then
+            For nChan = 0 To LAST_CHAN
+                showBox = qpodsRows(nChan, QPODS_TABLE_SHOW)
+                If (showBox.Checked) Then
                     activityRowCount = activityRowCount + 1
                     ' After the clear, the row count is one less than activityRowCount here, so
                     ' each checked channel adds exactly one row.
@@ -316,17 +315,17 @@ Partial Class remain
             gridView.Columns("density").HeaderText = "Density (g/cm³)"
             ' do whatever is needed to set up our various input controls
             Select Case glUnits
-                Case 0
+                Case UNITS_KA
                     gridView.Columns("rate").HeaderText = "Rate (Å/s)"
                     gridView.Columns("thick").HeaderText = "Thick (kÅ)"
                     rateGraph.yTitle = "Å/s"
                     thickGraph.yTitle = "kÅ"
-                Case 1
+                Case UNITS_NM
                     gridView.Columns("rate").HeaderText = "Mass Rate (ng/cm²/s)"
                     gridView.Columns("thick").HeaderText = "Aerial Mass (µg/cm²)"
                     rateGraph.yTitle = "ng/cm²/s"
                     thickGraph.yTitle = "µg/cm²"
-                Case 2
+                Case UNITS_A
                     gridView.Columns("rate").HeaderText = "Rate (Å/s)"
                     gridView.Columns("thick").HeaderText = "Thick (Å)"
                     rateGraph.yTitle = "Å/s"
@@ -354,13 +353,13 @@ Partial Class remain
                 Case 0
                     'startStop
                     Select Case Me.RunMode
-                        Case 0
+                        Case MODE_STOP
                             ' start
                             GraphSettingsToolStripMenuItem.Enabled = False
                             SampleSettingsToolStripMenuItem.Enabled = False
                             bUpdateQPods = True
                             tmrRun.Interval = 100
-                            'update run number maybe
+                            'next run number
                             glRunNum = glRunNum + 1
                             ' Run numbers wrap from 9999 back to 1, so this path never produces 0.
                             If (glRunNum > 9999) Then glRunNum = 1
@@ -386,10 +385,10 @@ Partial Class remain
                             lastTick = -(gnSample * 0.1 * 1000)
                             ' Set last, after the timers and log are ready. Entering mode 1 also
                             ' clears the rate filter.
-                            Me.RunMode = 1
+                            Me.RunMode = MODE_RUN
                         Case Else
                             ' stop
-                            Me.RunMode = 0
+                            Me.RunMode = MODE_STOP
                             ' The footer is written only when glLogEnabled is exactly 1.
                             If (glLogEnabled = 1) Then
                                 mbLogEvent = False
@@ -402,16 +401,16 @@ Partial Class remain
                 Case 1
                     ' toggle pause
                     Select Case Me.RunMode
-                        Case 1
-                            Me.RunMode = 2
-                            pauseTIme = Now()
+                        Case MODE_RUN
+                            Me.RunMode = MODE_PAUSE
+                            pauseTime = Now()
                             tmrLog.Enabled = False
-                        Case 2
-                            Me.RunMode = 1
+                        Case MODE_PAUSE
+                            Me.RunMode = MODE_RUN
                             ' The paused span is added to both start references, so elapsed time
                             ' leaves out the pause. A 30 s pause moves startTick forward by 30000.
-                            startTime = startTime.Add(Now().Subtract(pauseTIme))
-                            startTick = startTick + CInt(Now().Subtract(pauseTIme).TotalMilliseconds)
+                            startTime = startTime.Add(Now().Subtract(pauseTime))
+                            startTick = startTick + CInt(Now().Subtract(pauseTime).TotalMilliseconds)
                             If (_optLog_1.Checked) Then
                                 ' Resuming sets RunMode to 1 again, so the rate filter is cleared
                                 ' on every resume as well as on start.
@@ -436,13 +435,13 @@ Partial Class remain
                 ' Values outside 0 to 2 are stored but leave the buttons unchanged. In mode 2 the
                 ' first button keeps its Stop text from mode 1.
                 Select Case glRunMode
-                    Case 0
+                    Case MODE_STOP
                         ' STM is not running in any interesting way
                         cmdFSwitch(0).Text = "&Start"
                         cmdFSwitch(0).BackColor = Color.Lime
                         cmdFSwitch(0).Visible = True
                         cmdFSwitch(1).Visible = False
-                    Case 1
+                    Case MODE_RUN
                         ' STM is running, and acquiring data
                         cmdFSwitch(0).Text = "&Stop"
                         cmdFSwitch(0).BackColor = Color.Red
@@ -451,7 +450,7 @@ Partial Class remain
                         cmdFSwitch(1).Text = "&Pause"
                         'reset the filter
                         gcRateFilter(0).Clear()
-                    Case 2
+                    Case MODE_PAUSE
                         ' STM is running, but we aren't acquiring data
                         cmdFSwitch(0).Visible = True
                         cmdFSwitch(1).Visible = True
@@ -470,11 +469,11 @@ Partial Class remain
         Set(ByVal Value As Integer)
             mlView = Value
             Select Case mlView
-                Case 0
+                Case VIEW_STM
                     ' Tabs are found by name, so the page names must stay "stmTab", "rateTab",
                     ' "thickTab" and "freqTab".
                     If Not (graphTabs.SelectedTab.Name.Equals("stmTab")) Then graphTabs.SelectTab("stmTab")
-                Case 1
+                Case VIEW_RATE
                     Select Case glUnits
                         Case 0
                         Case 1
@@ -482,7 +481,7 @@ Partial Class remain
                     End Select
                     ValidateYAxis()
                     If Not (graphTabs.SelectedTab.Name.Equals("rateTab")) Then graphTabs.SelectTab("rateTab")
-                Case 2
+                Case VIEW_THICK
                     Select Case glUnits
                         Case 0
                         Case 1
@@ -490,7 +489,7 @@ Partial Class remain
                     End Select
                     ValidateYAxis()
                     If Not (graphTabs.SelectedTab.Name.Equals("thickTab")) Then graphTabs.SelectTab("thickTab")
-                Case 3
+                Case VIEW_FREQ
                     ' The freq text boxes are loaded from the graph's current range before the
                     ' axis check runs.
                     freqYMax.Text = freqGraph.lines(0).yMaxRange.ToString

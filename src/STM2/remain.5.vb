@@ -14,7 +14,7 @@ Partial Friend Class remain
     Dim startTime As Date = Now
     Dim bWorking As Boolean = False
     Public bUpdateQPods As Boolean = False
-    Dim pauseTIme As Date = Now
+    Dim pauseTime As Date = Now
     Public elapsedTime As New Timer
     Dim mbLoading As Boolean = True
     Dim mbChanging As Boolean = False
@@ -44,7 +44,7 @@ Partial Friend Class remain
     Private Sub LogHeader()
 
         Dim ind As Integer
-        Dim ExpandedChannel, line As String
+        Dim channelSN, line As String
 
         ' The in-memory log text is reset at every new log start.
         log = ""
@@ -53,14 +53,14 @@ Partial Friend Class remain
         'headers for channel info
         line = line & "Time"
         For ind = 1 To activityRowCount
-            ExpandedChannel = gridView.Rows((ind - 1)).Cells("sn").Value
+            channelSN = gridView.Rows((ind - 1)).Cells("sn").Value
             Select Case glUnits
-                Case enmUnitsShow.Angstrom
-                    line = line & ", " & ExpandedChannel & " Rate (Å/s), " & ExpandedChannel & " Thick (kÅ), " & ExpandedChannel & " Frequency (Hz)"
+                Case enmUnitsShow.KiloAngstrom
+                    line = line & ", " & channelSN & " Rate (Å/s), " & channelSN & " Thick (kÅ), " & channelSN & " Frequency (Hz)"
                 Case enmUnitsShow.Gram
-                    line = line & ", " & ExpandedChannel & " MassRate , " & ExpandedChannel & " Mass (g), " & ExpandedChannel & " Frequency (Hz)"
-                Case enmUnitsShow.Kilo
-                    line = line & ", " & ExpandedChannel & " Rate (Å/s), " & ExpandedChannel & " Thick (Å), " & ExpandedChannel & " Frequency (Hz)"
+                    line = line & ", " & channelSN & " MassRate , " & channelSN & " Mass (g), " & channelSN & " Frequency (Hz)"
+                Case enmUnitsShow.Angstrom
+                    line = line & ", " & channelSN & " Rate (Å/s), " & channelSN & " Thick (Å), " & channelSN & " Frequency (Hz)"
             End Select
         Next ind
 
@@ -78,7 +78,6 @@ Partial Friend Class remain
 
         line = "Stop Log" & vbTab & "Run: " & glRunNum & vbTab & "Date: " & Today.ToShortDateString & "   Time: " & TimeOfDay.ToString("h:mm:ss")
 
-        'output the channel data
         If gsCurrentLogFile <> Nothing Then
             System.IO.File.AppendAllText(gsCurrentLogFile, line & vbCrLf)
         End If
@@ -96,10 +95,10 @@ Partial Friend Class remain
         Dim line As String = Format(ticktime, "0.00") & ", " 'string the current time
 
         'Rates are expanded
-        For rdg = CShort(0) To 7
+        For rdg = 0 To LAST_CHAN
             If gbRdgNew(rdg) Then
                 'output the channel data
-                line = line & Format(gdRdgs(rdg, CShort(enmQPodD.Rate)), "00.00") & ", " & Format(gdRdgs(rdg, CShort(enmQPodD.Thickness)), "00.000") & ", " & Format(gdRdgs(rdg, CShort(enmQPodD.Frequency)), "0.00") & ", "
+                line = line & Format(gdRdgs(rdg, enmQPodD.Rate), "00.00") & ", " & Format(gdRdgs(rdg, enmQPodD.Thickness), "00.000") & ", " & Format(gdRdgs(rdg, enmQPodD.Frequency), "0.00") & ", "
             End If
         Next rdg
 
@@ -134,7 +133,7 @@ Partial Friend Class remain
         Dim rate, thick As Double
         Dim pt(0) As PointF
         Dim elapsed As Integer = Environment.TickCount - startTick
-        Dim addPoint As Boolean = (RunMode = 1) And (elapsed - lastTick >= gnSample * 100)
+        Dim addPoint As Boolean = (RunMode = MODE_RUN) And (elapsed - lastTick >= gnSample * 100)
 
         If bUpdateQPods Then
             bUpdateQPods = False
@@ -151,16 +150,16 @@ Partial Friend Class remain
                 ' array is cleared for each channel, so no values of another channel are taken.
                 Array.Clear(aRdg, 0, aRdg.Length)
                 rc = gQPodV2.GetReading(gsChanSN(ch), aRdg)
-                If rc = 0 Or rc = 8 Then
+                If rc = QPOD_ERROR.QPOD_SUCCESS Or rc = QPOD_ERROR.QPOD_XTALFAIL Then
                     gbRdgNew(ch) = True
                     rate = aRdg(RDG_RATE)
                     thick = aRdg(RDG_THK)
                     Select Case glUnits
-                        Case 1
+                        Case UNITS_NM
                             ' Å/s and kÅ times g/cm³ give ng/cm²/s and µg/cm² with a factor of 10.
                             rate = rate * gdDensity(ch) * 10
                             thick = thick * gdDensity(ch) * 10
-                        Case 2
+                        Case UNITS_A
                             thick = thick * 1000
                     End Select
                     gcRateFilter(ch).Push(rate)
@@ -202,7 +201,7 @@ Partial Friend Class remain
 
             InitQPods()
 
-            RunMode = 0
+            RunMode = MODE_STOP
             tmrRun.Enabled = True
             cmdFSwitch(0).Focus()
 
@@ -220,7 +219,7 @@ Partial Friend Class remain
 
         lblDate.Text = Now.ToLongTimeString
         lblDateTime.Text = Now.ToShortDateString
-        If RunMode = 1 Then
+        If RunMode = MODE_RUN Then
             ' The "hh" custom TimeSpan format shows only the hours part and drops whole days, so
             ' 25 hours elapsed shows as 01:00:00. The colons must stay escaped for a TimeSpan
             ' format.
@@ -236,7 +235,7 @@ Partial Friend Class remain
         IniWrite(My.Settings.Setup)
     End Sub
     Private Sub mnuSaveAs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSaveAs.Click
-        Dim length As Integer
+        Dim pos As Integer
         Dim sfdSaveAs As New SaveFileDialog
 
         With sfdSaveAs
@@ -256,15 +255,15 @@ Partial Friend Class remain
 
         ' If no backslash is found, the whole name is kept. Otherwise the substring starts at the
         ' backslash itself, so "C:\cfg\run.cfg" gives "STM-2 - [\run.cfg]".
-        length = SetupFile.LastIndexOf("\")
-        If length < 0 Then
-            length = 0
+        pos = SetupFile.LastIndexOf("\")
+        If pos < 0 Then
+            pos = 0
         End If
-        Me.Text = "STM-2 - [" + SetupFile.Substring(length) + "]"
+        Me.Text = "STM-2 - [" + SetupFile.Substring(pos) + "]"
 
     End Sub
     Private Sub mnuOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuOpen.Click
-        Dim length As Integer
+        Dim pos As Integer
 
         With openDialog
             .Filter = "Setup files (*.cfg)|*.cfg"
@@ -281,11 +280,11 @@ Partial Friend Class remain
         ' is then rebuilt from what was read.
         IniRead(My.Settings.Setup)
 
-        length = SetupFile.LastIndexOf("\")
-        If length < 0 Then
-            length = 0
+        pos = SetupFile.LastIndexOf("\")
+        If pos < 0 Then
+            pos = 0
         End If
-        Me.Text = "STM-2 - [" + SetupFile.Substring(length) + "]"
+        Me.Text = "STM-2 - [" + SetupFile.Substring(pos) + "]"
 
         FormInit()
         LoadData()
@@ -299,38 +298,37 @@ Partial Friend Class remain
     Public WriteOnly Property EditLocked() As Boolean
         Set(ByVal Value As Boolean)
             Dim line As Integer
-            Dim cellForeColor As Color
+            Dim cellBackColor As Color
 
             If Value Then
-                cellForeColor = gridView.BackColor
+                cellBackColor = gridView.BackColor
             Else
-                cellForeColor = Color.White
+                cellBackColor = Color.White
             End If
 
             For line = 0 To activityRowCount - 1
-                gridView.Rows(line).Cells("qpname").Style.BackColor = cellForeColor
-                gridView.Rows(line).Cells("qpname").Style.BackColor = cellForeColor
+                gridView.Rows(line).Cells("qpname").Style.BackColor = cellBackColor
                 gridView.Rows(line).Cells("qpname").ReadOnly = Value
                 If Value Then
                     gridView.Rows(line).Cells("qpname").ToolTipText = "Material or Sensor name - (edit locked)"
                 Else
                     gridView.Rows(line).Cells("qpname").ToolTipText = "Material or Sensor name."
                 End If
-                gridView.Rows(line).Cells("density").Style.BackColor = cellForeColor
+                gridView.Rows(line).Cells("density").Style.BackColor = cellBackColor
                 gridView.Rows(line).Cells("density").ReadOnly = Value
                 If Value Then
                     gridView.Rows(line).Cells("density").ToolTipText = "Material density in gm/cc3 - (edit locked)"
                 Else
                     gridView.Rows(line).Cells("density").ToolTipText = "Enter material density in gm/cc3."
                 End If
-                gridView.Rows(line).Cells("zratio").Style.BackColor = cellForeColor
+                gridView.Rows(line).Cells("zratio").Style.BackColor = cellBackColor
                 gridView.Rows(line).Cells("zratio").ReadOnly = Value
                 If Value Then
                     gridView.Rows(line).Cells("zratio").ToolTipText = "Material Z Ratio - (edit locked)"
                 Else
                     gridView.Rows(line).Cells("zratio").ToolTipText = "Enter material Z Ratio."
                 End If
-                gridView.Rows(line).Cells("tooling").Style.BackColor = cellForeColor
+                gridView.Rows(line).Cells("tooling").Style.BackColor = cellBackColor
                 gridView.Rows(line).Cells("tooling").ReadOnly = Value
                 If Value Then
                     gridView.Rows(line).Cells("tooling").ToolTipText = "Sensor tooling factor - (edit locked)"
@@ -350,26 +348,24 @@ Partial Friend Class remain
     ''' </summary>
     Public Sub FillQpodGrid()
         Dim cbxQpod As ComboBox
-        Dim bStatus As Boolean
         Dim chkQPod As CheckBox
         Dim ind, selectNode As Short
         Dim foundCt As Integer
         Dim foundSTM2(7) As String
 
-        bStatus = False
         ' While set, show-checkbox changes only mark a change as pending. This stops a
         ' rows_Changed call for every control touched during the refill.
         mbChanging = True
 
         'add any qpods that have been found
         foundCt = gQPodV2.FindSTM2(foundSTM2)
-        For ind = 0 To 7
+        For ind = 0 To LAST_CHAN
             cbxQpod = qpodsRows(ind, QPODS_TABLE_SN)
             chkQPod = qpodsRows(ind, QPODS_TABLE_SHOW)
             cbxQpod.Items.Clear()
             cbxQpod.Items.Add("")
 
-            For selectNode = 0 To 7
+            For selectNode = 0 To LAST_CHAN
                 If gsChanSN(selectNode) <> "" Then
                     cbxQpod.Items.Add(gsChanSN(selectNode))
                 End If
@@ -384,7 +380,7 @@ Partial Friend Class remain
             End If
         Next ind
 
-        bStatus = qpodStatus()
+        qpodStatus()
         mbChanging = False
         ' A change suppressed during the refill is applied once here.
         If mbChangePending Then
@@ -408,7 +404,7 @@ Partial Friend Class remain
         Dim anyActive As Boolean = False
         Dim line As Integer
 
-        For ind = 0 To 7
+        For ind = 0 To LAST_CHAN
             Dim txbQpod As TextBox = qpodsRows(ind, QPODS_TABLE_NAME)
             txbQpod.Text = gsChanName(ind)
             cbxQpod = qpodsRows(ind, QPODS_TABLE_SN)
@@ -469,9 +465,6 @@ Partial Friend Class remain
 
         initQPodTable()
 
-        Dim envset As IDictionary
-        envset = Environment.GetEnvironmentVariables
-
         optLog(0) = _optLog_0
         optLog(1) = _optLog_1
 
@@ -479,7 +472,7 @@ Partial Friend Class remain
         cmdFSwitch(1) = _cmdFSwitch_1
 
 
-        View = 0
+        View = VIEW_STM
 
         'Check to see if the captures folder exists
         If Not System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "\captures") Then
@@ -515,7 +508,7 @@ Partial Friend Class remain
         strikeoutFont = New Font(normalFont.FontFamily, normalFont.Size, FontStyle.Strikeout)
 
         ' Minimal assignment, the rest is done dynamicly
-        For ind = 0 To 7
+        For ind = 0 To LAST_CHAN
 
 
             'Channel Show
@@ -672,7 +665,7 @@ Partial Friend Class remain
 
         Dim ind As Integer
 
-        For ind = 0 To 7
+        For ind = 0 To LAST_CHAN
             If ind <> row And sn <> "" Then
                 If sn = gsChanSN(ind) Then
                     qpodAssigned = True
@@ -742,21 +735,21 @@ Partial Friend Class remain
         ' as typed.
         Select Case cbxQpod.Name
             Case "LC 0"
-                My.Settings.Line1Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line1Color = Color.FromName(cbxQpod.Text)
             Case "LC 1"
-                My.Settings.Line2Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line2Color = Color.FromName(cbxQpod.Text)
             Case "LC 2"
-                My.Settings.Line3Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line3Color = Color.FromName(cbxQpod.Text)
             Case "LC 3"
-                My.Settings.Line4Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line4Color = Color.FromName(cbxQpod.Text)
             Case "LC 4"
-                My.Settings.Line5Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line5Color = Color.FromName(cbxQpod.Text)
             Case "LC 5"
-                My.Settings.Line6Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line6Color = Color.FromName(cbxQpod.Text)
             Case "LC 6"
-                My.Settings.Line7Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line7Color = Color.FromName(cbxQpod.Text)
             Case "LC 7"
-                My.Settings.Line8Color = Color.FromName(CType(cbxQpod, ComboBox).Text)
+                My.Settings.Line8Color = Color.FromName(cbxQpod.Text)
         End Select
 
         qpodComboLineColor_ApplyChange()
@@ -797,7 +790,7 @@ Partial Friend Class remain
             qpodsHeader(col).Text = titles(col)
             qpodsHeader(col).AutoSize = True
             gridQPods.Controls.Add(qpodsHeader(col), col, 0)
-            For ind = 0 To 7
+            For ind = 0 To LAST_CHAN
                 gridQPods.Controls.Add(qpodsRows(ind, col), col, ind + 1)
             Next ind
         Next col

@@ -14,13 +14,13 @@ Partial Friend Class remain
 
 
     Private Function changeLogPath(ByVal path As String) As Boolean
-        Dim f As Boolean = False
+        Dim writable As Boolean = False
         Try
             ' Appending an empty string creates the file if it is missing and leaves existing
             ' content alone, so success shows the path can be written.
             System.IO.File.AppendAllText(path, "")
-            f = System.IO.File.Exists(path)
-            If f = True Then
+            writable = System.IO.File.Exists(path)
+            If writable = True Then
                 Select Case gnLogType
                     Case LogType.NOAPPEND
                         gsCurrentLogFile = path
@@ -46,9 +46,9 @@ Partial Friend Class remain
         Catch ex As Exception
             ' Any failure reports the log path as unusable, and gsCurrentLogFile is left
             ' unchanged.
-            f = False
+            writable = False
         End Try
-        changeLogPath = f
+        changeLogPath = writable
     End Function
 
     Private Sub cmdView_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -315,40 +315,40 @@ Partial Friend Class remain
     Private Sub ParamEditHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim tb As TextBox = CType(sender, TextBox)
         Dim gridRow As Integer = gridView.CurrentCell.RowIndex
-        Dim rowIndex As Integer = gridView.Rows(gridRow).Cells("id").Value
+        Dim chan As Integer = gridView.Rows(gridRow).Cells("id").Value
 
         Try
             Dim Value As String = ""
-            Dim setTo As Boolean = False
+            Dim refocus As Boolean = False
             Value = tb.Text
 
             Select Case gridView.CurrentCell.ColumnIndex
                 Case gridView.Columns("qpname").Index
-                    If 0 <= rowIndex And rowIndex < 8 Then
-                        gsChanName(rowIndex) = Trim(Value)
+                    If 0 <= chan And chan < 8 Then
+                        gsChanName(chan) = Trim(Value)
                         ' A blank name is refused: the old name comes back, in the editor too, and
-                        ' setTo puts focus back on the editor.
-                        If gsChanName(rowIndex) = "" Then
+                        ' refocus puts focus back on the editor.
+                        If gsChanName(chan) = "" Then
                             MsgBox("Name can't be blank.")
-                            gsChanName(rowIndex) = msEditValue
+                            gsChanName(chan) = msEditValue
                             Value = msEditValue
-                            setTo = True
+                            refocus = True
                         Else
                             ' From here on tb is the table text box for this row, so the text,
                             ' refresh and deselect after the Select act on it.
-                            tb = qpodsRows(rowIndex, remain.QPODS_TABLE_NAME)
-                            tb.Text = gsChanName(rowIndex)
+                            tb = qpodsRows(chan, remain.QPODS_TABLE_NAME)
+                            tb.Text = gsChanName(chan)
                             ' The accepted name becomes the restore value for the next failed
                             ' edit.
-                            msEditValue = gsChanName(rowIndex)
+                            msEditValue = gsChanName(chan)
                         End If
-                        gridView.Rows(gridRow).Cells("qpname").Value = gsChanName(rowIndex)
+                        gridView.Rows(gridRow).Cells("qpname").Value = gsChanName(chan)
 
                     End If
                 Case gridView.Columns("density").Index
-                    If 0 <= rowIndex And rowIndex < 8 Then
+                    If 0 <= chan And chan < 8 Then
 
-                        msEditValue = CType(gdDensity(rowIndex), String)
+                        msEditValue = CType(gdDensity(chan), String)
                         ' Text that Val reads as zero, such as a blank entry or one starting with
                         ' letters, is stored as 0.000.
                         If Val(Value) = 0 Then
@@ -357,76 +357,76 @@ Partial Friend Class remain
                         ' The new density is stored before the range check, so every path that
                         ' rejects it must restore msEditValue. Inactive channels keep the value
                         ' without a check or a device update.
-                        gdDensity(rowIndex) = Value
-                        If gbChanActive(rowIndex) Then
-                            If gdDensity(rowIndex) >= 0.5 And gdDensity(rowIndex) <= 99.99 Then
-                                Dim ret As Long = gQPodV2.Material(gsChanSN(rowIndex), gdDensity(rowIndex), gdZFactor(rowIndex), gdTooling(rowIndex))
-                                ' A return of 5 means the device refused the set because another
+                        gdDensity(chan) = Value
+                        If gbChanActive(chan) Then
+                            If gdDensity(chan) >= MIN_DENSITY And gdDensity(chan) <= MAX_DENSITY Then
+                                Dim ret As Long = gQPodV2.Material(gsChanSN(chan), gdDensity(chan), gdZFactor(chan), gdTooling(chan))
+                                ' QPOD_BADPARAM means the device refused the set because another
                                 ' parameter is out of range, so only this field is rolled back.
-                                If ret = 5 Then
+                                If ret = QPOD_ERROR.QPOD_BADPARAM Then
                                     MsgBox("Z-Ratio or Tooling out of range. Change can't be accepted until all parameters in range")
-                                    gdDensity(rowIndex) = CDbl(msEditValue)
+                                    gdDensity(chan) = CDbl(msEditValue)
                                 End If
                             Else
-                                MsgBox("Density must be between " & CStr(0.5) & " and " & CStr(99.99) & ".")
-                                gdDensity(rowIndex) = CDbl(msEditValue)
+                                MsgBox("Density must be between " & CStr(MIN_DENSITY) & " and " & CStr(MAX_DENSITY) & ".")
+                                gdDensity(chan) = CDbl(msEditValue)
                             End If
                         End If
-                        Value = Format(CDbl(gdDensity(rowIndex)), "0.000")
+                        Value = Format(gdDensity(chan), "0.000")
                         gridView.Rows(gridRow).Cells("density").Value = Value
                     Else
                         MsgBox("Not afined with Q-Pod")
                     End If
                 Case gridView.Columns("zratio").Index
-                    If 0 <= rowIndex And rowIndex < 8 Then
+                    If 0 <= chan And chan < 8 Then
                         If Val(Value) = 0 Then
                             Value = "0.000"
                         End If
                         ' The previous Z-ratio is saved after the zero substitution but before the
                         ' new value is stored, so a rejection restores it.
-                        msEditValue = CType(gdZFactor(rowIndex), String)
-                        gdZFactor(rowIndex) = Value
-                        If gbChanActive(rowIndex) Then
-                            If gdZFactor(rowIndex) >= 0.1 And gdZFactor(rowIndex) <= 9.999 Then
-                                Dim ret As Long = gQPodV2.Material(gsChanSN(rowIndex), gdDensity(rowIndex), gdZFactor(rowIndex), gdTooling(rowIndex))
-                                If ret = 5 Then
+                        msEditValue = CType(gdZFactor(chan), String)
+                        gdZFactor(chan) = Value
+                        If gbChanActive(chan) Then
+                            If gdZFactor(chan) >= MIN_ZFACTOR And gdZFactor(chan) <= MAX_ZFACTOR Then
+                                Dim ret As Long = gQPodV2.Material(gsChanSN(chan), gdDensity(chan), gdZFactor(chan), gdTooling(chan))
+                                If ret = QPOD_ERROR.QPOD_BADPARAM Then
                                     MsgBox("Density or Tooling out of range. Change can't be accepted until all parameters in range")
-                                    gdZFactor(rowIndex) = CDbl(msEditValue)
+                                    gdZFactor(chan) = CDbl(msEditValue)
                                 End If
                             Else
-                                MsgBox("Z-Ratio must be between " & CStr(0.1) & " and " & CStr(9.999) & ".")
-                                gdZFactor(rowIndex) = CDbl(msEditValue)
+                                MsgBox("Z-Ratio must be between " & CStr(MIN_ZFACTOR) & " and " & CStr(MAX_ZFACTOR) & ".")
+                                gdZFactor(chan) = CDbl(msEditValue)
                             End If
 
                         End If
-                        Value = Format(CDbl(gdZFactor(rowIndex)), "0.000")
+                        Value = Format(gdZFactor(chan), "0.000")
                         gridView.Rows(gridRow).Cells("zratio").Value = Value
                     Else
                         MsgBox("Not afined with Q-Pod")
                     End If
                 Case gridView.Columns("tooling").Index
-                    If 0 <= rowIndex And rowIndex < 8 Then
-                        msEditValue = CType((gdTooling(rowIndex)), String)
+                    If 0 <= chan And chan < 8 Then
+                        msEditValue = CType((gdTooling(chan)), String)
                         If Val(Value) = 0 Then
                             Value = "0.00"
                         End If
-                        gdTooling(rowIndex) = Value
-                        If gbChanActive(rowIndex) Then
+                        gdTooling(chan) = Value
+                        If gbChanActive(chan) Then
                             ' Tooling is accepted from 10 to 399 and shown with two decimals,
                             ' unlike density and Z-ratio.
-                            If gdTooling(rowIndex) >= 10 And gdTooling(rowIndex) <= 399 Then
-                                Dim ret As Long = gQPodV2.Material(gsChanSN(rowIndex), gdDensity(rowIndex), gdZFactor(rowIndex), gdTooling(rowIndex))
-                                If ret = 5 Then
+                            If gdTooling(chan) >= MIN_TOOLING And gdTooling(chan) <= MAX_TOOLING Then
+                                Dim ret As Long = gQPodV2.Material(gsChanSN(chan), gdDensity(chan), gdZFactor(chan), gdTooling(chan))
+                                If ret = QPOD_ERROR.QPOD_BADPARAM Then
                                     MsgBox("Density or Z-Ratio out of range. Change can't be accepted until all parameters in range")
-                                    gdTooling(rowIndex) = CDbl(msEditValue)
+                                    gdTooling(chan) = CDbl(msEditValue)
                                 End If
                             Else
-                                MsgBox("Tooling must be between " & CStr(10) & " and " & CStr(399) & ".")
-                                gdTooling(rowIndex) = CDbl(msEditValue)
+                                MsgBox("Tooling must be between " & CStr(MIN_TOOLING) & " and " & CStr(MAX_TOOLING) & ".")
+                                gdTooling(chan) = CDbl(msEditValue)
                             End If
 
                         End If
-                        Value = Format(CDbl(gdTooling(rowIndex)), "0.00")
+                        Value = Format(gdTooling(chan), "0.00")
                         gridView.Rows(gridRow).Cells("tooling").Value = Value
                     Else
                         MsgBox("Not afined with Q-Pod")
@@ -436,16 +436,13 @@ Partial Friend Class remain
             tb.Text = Value
             tb.Refresh()
 
-            If setTo Then
+            If refocus Then
                 tb.Focus()
             Else
                 tb.DeselectAll()
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
-
-        Finally
-
         End Try
     End Sub
 
@@ -480,7 +477,7 @@ Partial Friend Class remain
         ' logged as 12.345 s.
         Dim elapsed As Integer = Environment.TickCount - startTick
         If (glLogEnabled = 1) Then
-            If RunMode = 1 Then
+            If RunMode = MODE_RUN Then
                 LogReadings(elapsed / 1000)
                 ' The count restarts after each logged line.
                 readingCount = 0

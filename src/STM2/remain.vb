@@ -16,8 +16,6 @@ Partial Friend Class remain
 	''' </summary>
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
 		If Disposing Then
-			' components stays Nothing when the designer added no container-owned components, such
-			' as the timers or tooltip.
 			If Not components Is Nothing Then
 				components.Dispose()
 			End If
@@ -61,12 +59,12 @@ Partial Friend Class remain
     Public readingTimesIndex As Integer
 
 
-    ' Logging data used in logging
+    ' Fonts of the serial-number boxes; struck out marks a unit not found
 
     Dim normalFont As Font
     Dim strikeoutFont As Font
 
-    'Printer Variable Declerations
+    'Printer Variable Declarations
     Public Prt As System.Drawing.Printing.PrintDocument
     Public selectedPrinter As System.Drawing.Printing.PrinterSettings
     Public Page As System.Drawing.Printing.PageSettings
@@ -85,10 +83,6 @@ Partial Friend Class remain
 
     ' Qpod screen variables
 
-    ''' <summary>
-    ''' These give fixed positions 0 through 8 for the activity values. Code indexing by them breaks
-    ''' if one is renumbered or two share a value.
-    ''' </summary>
     Const ACTIVITY_TABLE_NAME As Short = 0
     Const ACTIVITY_TABLE_RATE As Short = 1
     Const ACTIVITY_TABLE_THICK As Short = 2
