@@ -7,18 +7,17 @@ Partial Friend Class GraphSet ' Property Pages
     ''' </summary>
     Private Sub GraphSet_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
-            Dim temp As Double
+            Dim xRangeSecs As Double
             ' GraphXRange is in seconds and is split into whole minutes and leftover seconds, e.g.
             ' 150.7 gives 2 minutes and 30 seconds; the fraction is dropped.
-            temp = My.Settings.GraphXRange
-            xAxisWidthMins.Value = CDec(Int(temp / 60))
-            xAxisWidthSecs.Value = CDec(Int(temp) Mod 60)
+            xRangeSecs = My.Settings.GraphXRange
+            xAxisWidthMins.Value = CDec(Int(xRangeSecs / 60))
+            xAxisWidthSecs.Value = CDec(Int(xRangeSecs) Mod 60)
 
-            Dim tempStr As String
             ' First copy actual parameters (not interim) to the set dialog variables 
 
             ' Rate graph
-            xAxisTextInterval.Value = CDec(Math.Floor(CDbl(remain.rateGraph.xAxisTextMajorInterval)))
+            xAxisTextInterval.Value = CDec(Math.Floor(remain.rateGraph.xAxisTextMajorInterval))
             rateTitle.Text = remain.rateGraph.mainTitle
             ' Setting a NumericUpDown to a value outside its Minimum..Maximum throws
             ' ArgumentOutOfRangeException, which ends the load here and leaves the colour lists
@@ -64,11 +63,10 @@ Partial Friend Class GraphSet ' Property Pages
             freqYAxisRes.Value = CDec(remain.freqGraph.yAxisTickResolution)
 
             ' Main Selection
-            tempStr = remain.graphTabs.SelectedTab.Text
             ' Only these three exact captions select a page; any other caption leaves the dialog's
             ' current page. Selecting a page raises graphTabs_SelectedIndexChanged, which selects
             ' the matching tab on remain.
-            Select Case tempStr
+            Select Case remain.graphTabs.SelectedTab.Text
                 Case "Rate"
                     graphTabs.SelectTab("RateGrph")
                 Case "Thickness"
@@ -78,7 +76,7 @@ Partial Friend Class GraphSet ' Property Pages
                 Case Else
             End Select
 
-            ' Initializing VB6 Combo Boxes
+            ' Fill the eight line colour lists
             colorsCombo1.Items.Clear()
             colorsCombo2.Items.Clear()
             colorsCombo3.Items.Clear()
@@ -115,9 +113,7 @@ Partial Friend Class GraphSet ' Property Pages
             ' up to 25 gives 1, up to 50 gives 2, up to 75 gives 3, and anything higher gives 4.
             ' For example, 30 selects entry 2. The list needs at least five entries, or setting
             ' the index throws.
-            Dim xf As Single
-            xf = remain.rateGraph.lines(0).xScrollFactor
-            Select Case xf
+            Select Case remain.rateGraph.lines(0).xScrollFactor
                 Case Is <= 5
                     xAxisScroll.SelectedIndex = 0
                 Case Is <= 25
@@ -130,13 +126,12 @@ Partial Friend Class GraphSet ' Property Pages
                     xAxisScroll.SelectedIndex = 4
             End Select
 
-            ' Before saving which helps to set the default run-time screen, save the selected tab of the user
-            ' This can be overriden after selecting a graph tab below
-            If remain.graphTabs.SelectedIndex = 1 Then
+            ' The dialog opens on the page of the graph the main window shows.
+            If remain.graphTabs.SelectedIndex = VIEW_RATE Then
                 graphTabs.SelectTab("rateGrph")
-            ElseIf remain.graphTabs.SelectedIndex = 2 Then
+            ElseIf remain.graphTabs.SelectedIndex = VIEW_THICK Then
                 graphTabs.SelectTab("thickGrph")
-            ElseIf remain.graphTabs.SelectedIndex = 3 Then
+            ElseIf remain.graphTabs.SelectedIndex = VIEW_FREQ Then
                 graphTabs.SelectTab("freqGrph")
             Else
                 graphTabs.SelectTab("CommonGrph")
@@ -215,10 +210,7 @@ Partial Friend Class GraphSet ' Property Pages
     ''' case, so remain's tab stays as it was.
     ''' </summary>
     Private Sub graphTabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles graphTabs.SelectedIndexChanged
-        Dim tabText As String
-
-        tabText = graphTabs.SelectedTab.Text
-        Select Case tabText
+        Select Case graphTabs.SelectedTab.Text
             Case "Rate"
                 remain.graphTabs.SelectTab("RateTab")
             Case "Thickness"
@@ -314,10 +306,10 @@ Partial Friend Class GraphSet ' Property Pages
         freqXAxisRes.Validating
 
         ' Round the value to the control's number of decimal places
-        Dim tb As NumericUpDown = CType(sender, NumericUpDown)
+        Dim upDown As NumericUpDown = CType(sender, NumericUpDown)
         ' Rounds the value to the number of decimal places the control shows, with halves rounded
         ' away from zero. For example, 2.345 with 2 decimal places becomes 2.35.
-        tb.Value = Math.Round(tb.Value, tb.DecimalPlaces, MidpointRounding.AwayFromZero)
+        upDown.Value = Math.Round(upDown.Value, upDown.DecimalPlaces, MidpointRounding.AwayFromZero)
     End Sub
 
 End Class

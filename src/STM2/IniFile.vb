@@ -224,11 +224,8 @@ Public Class iniItem
     End Sub
 
     Overrides Function toString() As String
-        Dim ret1 As String
-
         ' Produces one file line, e.g. name "x" with value "5" gives "x=5" plus a newline.
-        ret1 = name + "=" + value + vbNewLine
-        toString = ret1
+        toString = name + "=" + value + vbNewLine
     End Function
 
 End Class 'iniItem

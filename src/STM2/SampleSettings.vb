@@ -18,15 +18,15 @@ Public Class SampleSettings
         gsCurrentLogFile = currentLogFile
         gsLogFile = logFile
         If _optLogType_0.Checked Then
-            gnLogType = 0
+            gnLogType = LOG_OVERWRITE
             ' Overwrite removes the existing log as soon as OK is pressed, not when a run starts.
             If File.Exists(gsCurrentLogFile) Then
                 File.Delete(gsCurrentLogFile)
             End If
         ElseIf _optLogType_1.Checked Then
-            gnLogType = 1
+            gnLogType = LOG_APPEND
         Else
-            gnLogType = 2
+            gnLogType = LOG_RUN
         End If
         Me.Close()
     End Sub
@@ -52,7 +52,7 @@ Public Class SampleSettings
         txtInterval.Text = (numSample.Value * 0.1 * numLoggingRate.Value).ToString("#0.00")
     End Sub
 
-    Private Sub numPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSample.ValueChanged
+    Private Sub numSample_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSample.ValueChanged
         txtInterval.Text = (numSample.Value * 0.1 * numLoggingRate.Value).ToString("#0.00")
     End Sub
 
@@ -113,10 +113,10 @@ Public Class SampleSettings
             bAns = File.Exists(path)
             If bAns = True Then
                 ' The name follows the option checked on this form, as OK stores it.
-                Select Case If(_optLogType_0.Checked, 0, If(_optLogType_1.Checked, 1, 2))
-                    Case 0
+                Select Case If(_optLogType_0.Checked, LOG_OVERWRITE, If(_optLogType_1.Checked, LOG_APPEND, LOG_RUN))
+                    Case LOG_OVERWRITE
                         currentLogFile = path
-                    Case 2
+                    Case LOG_RUN
                         ' "C:\data.log" with run 7 becomes "C:\data_7.log".
                         If path.LastIndexOf(".") > 1 Then
                             Dim sFile As String, sExt As String
@@ -136,7 +136,7 @@ Public Class SampleSettings
         Return bAns
     End Function
 
-    Private Sub numPeriod_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles numSample.Leave
+    Private Sub numSample_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles numSample.Leave
         ' Leaving the samples box marks the change for remain.bUpdateQPods on OK.
         updateStms = True
     End Sub

@@ -193,7 +193,7 @@ Friend Class cFilter
     '       OUTPUT(S) :     None
     '
     '==============================================================================
-    Private Sub Class_Initialize_Renamed()
+    Private Sub InitializeBuffer()
         mlArraySize = 1
         ReDim mdFilterArray(mlArraySize)
 
@@ -201,6 +201,6 @@ Friend Class cFilter
     End Sub
     Public Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        InitializeBuffer()
     End Sub
 End Class

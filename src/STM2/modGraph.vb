@@ -7,7 +7,6 @@ Module modGraph
     '*    Sub/Function Name: GraphInit               
     '******************************************************************************
     Sub GraphInit()
-        Dim myError As Exception
         Try
             Dim g As ALNENEXGraph
 
@@ -35,8 +34,7 @@ Module modGraph
             g = Nothing
 
         Catch ex As Exception
-            myError = ex
-            MsgBox(myError.ToString, MsgBoxStyle.Exclamation)
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

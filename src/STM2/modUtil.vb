@@ -296,13 +296,11 @@ Module modUtil
     ''' <summary>
     ''' Returns seconds from datDay1 to datDay2, negative if datDay2 is earlier. OA dates count
     ''' days, so 1.5 hours gives 0.0625 * 86400 = 5400. The Integer assignment rounds to the nearest
-    ''' even number. After an exception the result is 0.
+    ''' whole number, halves to even. After an exception the result is 0.
     ''' </summary>
     Public Function DiffSeconds(datDay1 As Date, datDay2 As Date) As Integer
-        Dim dblDiff As Double
         Try
-            dblDiff = (datDay2.ToOADate - datDay1.ToOADate) * 86400
-            DiffSeconds = dblDiff
+            DiffSeconds = (datDay2.ToOADate - datDay1.ToOADate) * 86400
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try
