@@ -28,8 +28,8 @@ namespace SMDP_SVRLib {
         /// <summary>Free up resources.</summary>
         public void Dispose() {
             this.Finalize();
-            // Cleanup has already run directly, so the finalizer is suppressed to keep it from
-            // running twice.
+            // Finalize here is a plain method that the runtime never calls; SuppressFinalize only
+            // spares the object the finalization queue.
             System.GC.SuppressFinalize(this);
         }
     }
