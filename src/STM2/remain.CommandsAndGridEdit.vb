@@ -126,7 +126,7 @@ Partial Friend Class remain
         cmdFSwitch_Clicked(CShort(Array.IndexOf(cmdFSwitch, sender)))
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         InitQpods()
     End Sub
 
@@ -157,7 +157,7 @@ Partial Friend Class remain
         End Using
     End Sub
 
-    Private Sub CurentViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurentViewToolStripMenuItem.Click
+    Private Sub CurrentViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentViewToolStripMenuItem.Click
         SaveViewImage(View)
     End Sub
 

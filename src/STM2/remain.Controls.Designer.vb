@@ -22,7 +22,7 @@ Partial Class remain
     Public WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuFileSep3 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuHelpSep1 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents tmrRun As System.Windows.Forms.Timer
@@ -53,7 +53,7 @@ Partial Class remain
     Friend WithEvents rateTab As System.Windows.Forms.TabPage
     Friend WithEvents graphTabs As System.Windows.Forms.TabControl
     Friend WithEvents mnuPrintToFile As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CurentViewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CurrentViewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AllViewsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolTips As System.Windows.Forms.ToolTip
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator

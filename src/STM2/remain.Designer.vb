@@ -31,7 +31,7 @@ Partial Class remain
         Me.mnuFileSep2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuPrintToFile = New System.Windows.Forms.ToolStripMenuItem
-        Me.CurentViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CurrentViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AllViewsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.SaveInFolderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -41,7 +41,7 @@ Partial Class remain
         Me.GraphSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DisplaySettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SampleSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelpSep1 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem
         Me.tmrRun = New System.Windows.Forms.Timer(Me.components)
@@ -76,7 +76,7 @@ Partial Class remain
         Me.graphTabs = New System.Windows.Forms.TabControl
         Me.stmTab = New System.Windows.Forms.TabPage
         Me.gridQPods = New System.Windows.Forms.TableLayoutPanel
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnFind = New System.Windows.Forms.Button
         Me.ToolTips = New System.Windows.Forms.ToolTip(Me.components)
         Me.gridView = New System.Windows.Forms.DataGridView
         Me.sn = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -270,7 +270,7 @@ Partial Class remain
         '
         'MainMenu1
         '
-        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.EditToolStripMenuItem, Me.mnuAbout})
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.EditToolStripMenuItem, Me.mnuHelp})
         Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
         Me.MainMenu1.Name = "MainMenu1"
         Me.MainMenu1.Size = New System.Drawing.Size(684, 24)
@@ -319,17 +319,17 @@ Partial Class remain
         '
         'mnuPrintToFile
         '
-        Me.mnuPrintToFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CurentViewToolStripMenuItem, Me.AllViewsToolStripMenuItem, Me.ToolStripSeparator1, Me.SaveInFolderToolStripMenuItem})
+        Me.mnuPrintToFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CurrentViewToolStripMenuItem, Me.AllViewsToolStripMenuItem, Me.ToolStripSeparator1, Me.SaveInFolderToolStripMenuItem})
         Me.mnuPrintToFile.Name = "mnuPrintToFile"
         Me.mnuPrintToFile.Size = New System.Drawing.Size(191, 22)
         Me.mnuPrintToFile.Text = "Screen Image to File"
         '
-        'CurentViewToolStripMenuItem
+        'CurrentViewToolStripMenuItem
         '
-        Me.CurentViewToolStripMenuItem.Name = "CurentViewToolStripMenuItem"
-        Me.CurentViewToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.CurentViewToolStripMenuItem.Text = "Current View to JPG"
-        Me.CurentViewToolStripMenuItem.ToolTipText = "JPG image of current panel will be timestamped and saved  in ""capture"" folder unde" & _
+        Me.CurrentViewToolStripMenuItem.Name = "CurrentViewToolStripMenuItem"
+        Me.CurrentViewToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
+        Me.CurrentViewToolStripMenuItem.Text = "Current View to JPG"
+        Me.CurrentViewToolStripMenuItem.ToolTipText = "JPG image of current panel will be timestamped and saved  in ""capture"" folder unde" & _
             "r program files folder for QPod Application"
         '
         'AllViewsToolStripMenuItem
@@ -387,12 +387,12 @@ Partial Class remain
         Me.SampleSettingsToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
         Me.SampleSettingsToolStripMenuItem.Text = "Sample Settings..."
         '
-        'mnuAbout
+        'mnuHelp
         '
-        Me.mnuAbout.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpSep1, Me.mnuHelpAbout})
-        Me.mnuAbout.Name = "mnuAbout"
-        Me.mnuAbout.Size = New System.Drawing.Size(44, 20)
-        Me.mnuAbout.Text = "&Help"
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpSep1, Me.mnuHelpAbout})
+        Me.mnuHelp.Name = "mnuHelp"
+        Me.mnuHelp.Size = New System.Drawing.Size(44, 20)
+        Me.mnuHelp.Text = "&Help"
         '
         'mnuHelpSep1
         '
@@ -792,7 +792,7 @@ Partial Class remain
         '
         Me.stmTab.BackColor = System.Drawing.SystemColors.Control
         Me.stmTab.Controls.Add(Me.gridQPods)
-        Me.stmTab.Controls.Add(Me.Button1)
+        Me.stmTab.Controls.Add(Me.btnFind)
         Me.stmTab.Location = New System.Drawing.Point(4, 22)
         Me.stmTab.Name = "stmTab"
         Me.stmTab.Padding = New System.Windows.Forms.Padding(3)
@@ -821,19 +821,19 @@ Partial Class remain
         Me.gridQPods.TabIndex = 63
         Me.ToolTips.SetToolTip(Me.gridQPods, "Available QPod Channel Assignments")
         '
-        'Button1
+        'btnFind
         '
-        Me.Button1.BackColor = System.Drawing.SystemColors.Control
-        Me.Button1.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Button1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Button1.Location = New System.Drawing.Point(502, 9)
-        Me.Button1.Name = "Button1"
-        Me.Button1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Button1.Size = New System.Drawing.Size(90, 25)
-        Me.Button1.TabIndex = 62
-        Me.Button1.Text = "Find / Refresh"
-        Me.Button1.UseVisualStyleBackColor = False
+        Me.btnFind.BackColor = System.Drawing.SystemColors.Control
+        Me.btnFind.Cursor = System.Windows.Forms.Cursors.Default
+        Me.btnFind.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFind.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnFind.Location = New System.Drawing.Point(502, 9)
+        Me.btnFind.Name = "btnFind"
+        Me.btnFind.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnFind.Size = New System.Drawing.Size(90, 25)
+        Me.btnFind.TabIndex = 62
+        Me.btnFind.Text = "Find / Refresh"
+        Me.btnFind.UseVisualStyleBackColor = False
         '
         'gridView
         '

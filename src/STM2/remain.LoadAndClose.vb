@@ -10,7 +10,7 @@ Partial Friend Class remain
 	Public Shared QPODS_TABLE_MAXCOL As Short = 3
 	Public Shared QPODS_TABLE_NUMCOLS As Short = QPODS_TABLE_MAXCOL
 
-    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents btnFind As System.Windows.Forms.Button
 
     Private WithEvents myComboBox As ComboBox
 

@@ -51,7 +51,7 @@ Public Class CommandTests
     Public Sub FindRefreshSearchesAgainAndTellsOfNoUnit()
         Ui.Run(Sub()
                    Dim main As remain = Ui.Main()
-                   main.Button1.PerformClick()
+                   main.btnFind.PerformClick()
                    Assert.Equal({"No STM-2s detected." & vbCrLf & "Connect STM-2 to USB port and press Find."}, Ui.Notices)
                End Sub)
     End Sub
@@ -120,7 +120,7 @@ Public Class CommandTests
                    Assert.Equal(folder, STM2.My.MySettings.Default.captureFolder)
                    main.View = VIEW_RATE
 
-                   main.CurentViewToolStripMenuItem.PerformClick()
+                   main.CurrentViewToolStripMenuItem.PerformClick()
                    IO.File.Delete(IO.Directory.GetFiles(folder, "STM2 Rate *.jpg").Single())
                    main.AllViewsToolStripMenuItem.PerformClick()
                    Assert.Equal(VIEW_RATE, main.View)
