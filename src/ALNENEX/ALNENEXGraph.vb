@@ -585,8 +585,8 @@ Public Class ALNENEXGraph
             Dim tickLength As Integer
             Dim lastY As Single = viewHeight
             Dim yMin As Single = yMinRange
-            ' 1% of the tick step is the tolerance both for
-            ' skipping ticks at zero, which is drawn below, and for matching label multiples.
+            ' 1% of the tick step is the tolerance both for skipping ticks at zero, which is
+            ' drawn below, and for matching label multiples.
             Dim tolerance As Double = yAxisTickResolution * 0.01
             tickLength = tickLengthMajor
             Dim yScale As Double = viewHeight / (yMaxRange - yMinRange)

@@ -580,8 +580,8 @@ Public Class STM2
                     Case QPOD_ERROR.QPOD_BUSY
                         'Nothing
                     Case QPOD_ERROR.QPOD_NOREADING
-                    ' The QPOD_NOREADING case above has an empty body. VB Case blocks do not fall through, so
-                    ' QPOD_NOREADING raises nothing.
+                    ' The QPOD_NOREADING case above has an empty body. VB Case blocks do not
+                    ' fall through, so QPOD_NOREADING raises nothing.
                     Case QPOD_ERROR.QPOD_XTALFAIL
                         RaiseEvent QpodReading(Qpods(actindex).SerNum, aRdg)
                     Case Else

@@ -324,7 +324,7 @@ Partial Friend Class remain
 
             Select Case gridView.CurrentCell.ColumnIndex
                 Case gridView.Columns("qpname").Index
-                    If 0 <= chan And chan < 8 Then
+                    If 0 <= chan And chan <= LAST_CHAN Then
                         gsChanName(chan) = Trim(Value)
                         ' A blank name is refused: the old name comes back, in the editor too, and
                         ' refocus puts focus back on the editor.
@@ -346,7 +346,7 @@ Partial Friend Class remain
 
                     End If
                 Case gridView.Columns("density").Index
-                    If 0 <= chan And chan < 8 Then
+                    If 0 <= chan And chan <= LAST_CHAN Then
 
                         msEditValue = CType(gdDensity(chan), String)
                         ' Text that Val reads as zero, such as a blank entry or one starting with
@@ -378,7 +378,7 @@ Partial Friend Class remain
                         MsgBox("Not afined with Q-Pod")
                     End If
                 Case gridView.Columns("zratio").Index
-                    If 0 <= chan And chan < 8 Then
+                    If 0 <= chan And chan <= LAST_CHAN Then
                         If Val(Value) = 0 Then
                             Value = "0.000"
                         End If
@@ -405,7 +405,7 @@ Partial Friend Class remain
                         MsgBox("Not afined with Q-Pod")
                     End If
                 Case gridView.Columns("tooling").Index
-                    If 0 <= chan And chan < 8 Then
+                    If 0 <= chan And chan <= LAST_CHAN Then
                         msEditValue = CType((gdTooling(chan)), String)
                         If Val(Value) = 0 Then
                             Value = "0.00"
